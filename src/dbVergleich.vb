@@ -417,7 +417,7 @@ Module dbVergleich
     ''' disk. Anything else must be an existing file. With quiet set, failures return False without
     ''' a message.
     ''' </summary>
-    Friend Function plausi(db1 As String, db2 As String, quiet As Boolean) As Boolean
+    Friend Function plausi(db1 As String, db2 As String, Optional quiet As Boolean = False) As Boolean
         If db1.Trim = "" Then
             If Not quiet Then
                 MsgBox("Datenbank 1 nicht angegeben")
@@ -472,7 +472,7 @@ Module dbVergleich
 
     End Function
 
-    Friend Function openDB(db1 As String, db2 As String, quiet As Boolean) As Boolean
+    Friend Function openDB(db1 As String, db2 As String, Optional quiet As Boolean = False) As Boolean
         Try
 
             Dim servername As String
