@@ -70,7 +70,7 @@ Module auswRGAllgemein
             ds = vergleiche(ds, "DomiAnr", "Dominanz Anrechnung")
             ds = vergleiche(ds, "DomiZus", "Dominanz Zusage")
             ds = vergleiche(ds, "FBegGrundlage", "Finanzierung Grundlage")
-            If colSysParVJ.Item("FBegGrundlage") = "individuell" Or colSysParVJ.Item("FBegGrundlage") = "individuell" Then
+            If colSysParVJ.Item("FBegGrundlage") = "individuell" Or colsSysParAkt.Item("FBegGrundlage") = "individuell" Then
 
                 ds = vergleiche(ds, "FBeginn", "Finanzierungsbeginn")
             End If
@@ -101,8 +101,8 @@ Module auswRGAllgemein
             ds = vergleiche(ds, "RTmodyx", "Faktor yx", "0")
             ds = vergleiche(ds, "RTmodqxi", "Faktor qxi", "1")
             ds = vergleiche(ds, "RTmodTrendJahre", "Anz. Jahre kurzfr. Trend ", "10")
-            If colSysParVJ.Contains("flukPension") And colSysParVJ.Contains("flukPension") Then
-                If colSysParVJ.Item("flukPension") = "True" Or colSysParVJ.Item("flukPension") = "True" Then
+            If colSysParVJ.Contains("flukPension") And colsSysParAkt.Contains("flukPension") Then
+                If colSysParVJ.Item("flukPension") = "True" Or colsSysParAkt.Item("flukPension") = "True" Then
                     ds = vergleiche(ds, "flEndAlter", "Fluktuation bis")
                     ds = vergleiche(ds, "flWert", "Fluktuation Wert%")
                     ds = vergleiche(ds, "FluktuationVariante", "Fluktuation Variante")

@@ -132,6 +132,9 @@ Module dbVergleich
                         Dim stjetzt As Date = stichtagAkt
                         stichtagAkt = stichtagVJ
                         stichtagVJ = stjetzt
+                        Dim gespJetzt As Boolean = aktgespeichert
+                        aktgespeichert = vjgespeichert
+                        vjgespeichert = gespJetzt
                         privConnVj = privConn1
                         privConnAkt = privConn2
 
@@ -144,12 +147,12 @@ Module dbVergleich
                         mdvj = mandant1
                         mdakt = mandant2
 
-                        If aktbw = "BilMoG" OrElse aktbw = "PUC" Then
+                        If aktbw = "BilMoG" OrElse aktbw = "PUC" OrElse aktbw = "HGB Anwartschaftsbarwertverfahren (PUC)" OrElse aktbw = "IFRS (IAS 19) Anwartschaftsbarwertverfahren" Then
                             useBWAkt = True
                         Else
                             useBWAkt = useBw
                         End If
-                        If vjbw = "BilMoG" OrElse vjbw = "PUC" Then
+                        If vjbw = "BilMoG" OrElse vjbw = "PUC" OrElse vjbw = "HGB Anwartschaftsbarwertverfahren (PUC)" OrElse vjbw = "IFRS (IAS 19) Anwartschaftsbarwertverfahren" Then
                             useBWVJ = True
                         Else
                             useBWVJ = useBw
@@ -417,7 +420,7 @@ Module dbVergleich
     ''' disk. Anything else must be an existing file. With quiet set, failures return False without
     ''' a message.
     ''' </summary>
-    Friend Function plausi(db1 As String, db2 As String, Optional quiet As Boolean = False) As Boolean
+    Friend Function plausi(db1 As String, db2 As String, quiet As Boolean) As Boolean
         If db1.Trim = "" Then
             If Not quiet Then
                 MsgBox("Datenbank 1 nicht angegeben")
@@ -472,7 +475,7 @@ Module dbVergleich
 
     End Function
 
-    Friend Function openDB(db1 As String, db2 As String, Optional quiet As Boolean = False) As Boolean
+    Friend Function openDB(db1 As String, db2 As String, quiet As Boolean) As Boolean
         Try
 
             Dim servername As String

@@ -375,8 +375,8 @@ Friend Class frmBestand
             ' Unbinding first keeps the lists from showing old rows if plausi or openDB fails.
             cmbMandant1.DataSource = Nothing
             cmbMandant2.DataSource = Nothing
-            If dbVergleich.plausi(txtDB1.Text, txtDB2.Text) Then
-                If dbVergleich.openDB(txtDB1.Text, txtDB2.Text) Then
+            If dbVergleich.plausi(txtDB1.Text, txtDB2.Text, True) Then
+                If dbVergleich.openDB(txtDB1.Text, txtDB2.Text, True) Then
                     Dim clause1 As String
                     ' A sqlBestand of -1 means no filter, so every client row of that database is
                     ' listed. Any other value restricts the list to rows with that SQLBestand.
