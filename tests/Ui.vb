@@ -2,6 +2,9 @@ Imports System.Collections.Concurrent
 Imports System.Reflection
 Imports System.Threading
 
+' The tests share the one main window, so they run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs the program's main window on one UI thread for all tests, as My.Application would, and
 ''' answers the message boxes it shows (their texts are kept in Messages).
