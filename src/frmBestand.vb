@@ -1128,6 +1128,7 @@ Friend Class frmBestand
             ' The name and key date of the inventory chosen in the dialog are appended as the
             ' fifth and sixth colon-separated parts.
             Me.txtDB1.Text = txtDB1.Text & ":" & frm.SQLBestandsName & ":" & frm.SQLBestandStichtag
+            fillCmbMandanten()
 
         Catch ex As Exception
             MsgBox("Fehler in Zeile 19410:" & ex.Message + vbCrLf + ex.StackTrace, MsgBoxStyle.Exclamation, header)
@@ -1151,6 +1152,7 @@ Friend Class frmBestand
             frm.ShowDialog()
 
             Me.txtDB2.Text = txtDB2.Text & ":" & frm.SQLBestandsName & ":" & frm.SQLBestandStichtag
+            fillCmbMandanten()
 
         Catch ex As Exception
             MsgBox("Fehler in Zeile 19423:" & ex.Message + vbCrLf + ex.StackTrace, MsgBoxStyle.Exclamation, header)

@@ -109,6 +109,7 @@ Friend Class frmSQLBestand
 
     Private Sub lstStichtag_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstStichtag.SelectedIndexChanged
         Dim dr As DataRow = Nothing
+        leereInfoFelder()
         ' The portfolio list is refilled only when a date is actually selected.
         Dim ds As New clsMultiDS("SELECT Bestand,stichtagText FROM SQLBestand WHERE StichtagText='" & lstStichtag.Text.Replace("'", "''") & "' ORDER BY Stichtag DESC", "SQLBestand", norrerio5Conn, False, Nothing, False)
 
@@ -126,7 +127,6 @@ Friend Class frmSQLBestand
 
             End Try
         End If
-        leereInfoFelder()
 
     End Sub
 

@@ -191,7 +191,11 @@ Namespace FastReportViewer
                     nr += 1
                     kandidat = Strings.Left(name, 31 - CStr(nr).Length - 1) & "_" & nr
                 Loop
-                blaetter.Add(kandidat, tabelle)
+                ' Als schlichte DataTable: eine typisierte Tabelle ist eine Aufzählung ihrer Zeilen, die
+                ' MiniExcel sonst als Objekte mit Indexer abweist.
+                Dim blatt As New DataTable(tabelle.TableName)
+                blatt.Merge(tabelle)
+                blaetter.Add(kandidat, blatt)
             Next
             MiniExcel.SaveAs(fileName, blaetter, True, "Bericht", ExcelType.XLSX, Nothing, True)
         End Sub

@@ -45,4 +45,16 @@ Friend Module Inventar
         Return {Erzeuge("bestand2023.mdb", "bestand2023.sql"), Erzeuge("bestand2024.accdb", "bestand2024.sql")}
     End Function
 
+    ''' <summary>
+    ''' A SQL Server as the engine stand-in keeps one: a folder (the server name) holding the database Bestaende.mdf, made
+    ''' from the schema with the 2023 inventory as SQLBestand "Abschluss 2023" and the 2024 one as "Abschluss 2024" (and an
+    ''' empty "Planung 2024"), see data/sqlserver2023.sql and sqlserver2024.sql. Gives the folder.
+    ''' </summary>
+    Friend Function SqlServer() As String
+        Dim server As String = Path.Combine(Ordner, "sqlserver")
+        Directory.CreateDirectory(server)
+        Erzeuge(Path.Combine("sqlserver", "Bestaende.mdf"), "bestand2023.sql", "sqlserver2023.sql", "bestand2024.sql", "sqlserver2024.sql")
+        Return server
+    End Function
+
 End Module

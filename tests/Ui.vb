@@ -120,13 +120,72 @@ Friend Module Ui
 
     ''' <summary>Clicks the named button of the main window.</summary>
     Friend Sub Click(name As String)
-        Run(Sub() CType(Find(Main(False), name), Button).PerformClick())
+        Dim frm As ZalmeTro.frmBestand = Main(False)
+        Run(Sub() CType(Find(frm, name), Button).PerformClick())
     End Sub
 
     Friend Sub ClearMessages()
         SyncLock Messages
             Messages.Clear()
         End SyncLock
+    End Sub
+
+    ''' <summary>
+    ''' A DialogHandler for Mono's file and folder dialogs (their form's owner is the dialog): enters the path as the
+    ''' file name (FileDialog's name box) or as the folder (FolderBrowserDialog.SelectedPath) and presses its OK button.
+    ''' </summary>
+    Friend Function Waehle(pfad As String) As Func(Of Form, Boolean)
+        Const priv As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Return Function(f As Form)
+                   Dim dlg As Object = f.GetType.GetField("owner", priv)?.GetValue(f)
+                   If TypeOf dlg Is FileDialog Then
+                       CType(GetType(FileDialog).GetField("fileNameComboBox", priv).GetValue(dlg), ComboBox).Text = pfad
+                       CType(GetType(FileDialog).GetField("openSaveButton", priv).GetValue(dlg), Button).PerformClick()
+                   ElseIf TypeOf dlg Is FolderBrowserDialog Then
+                       CType(dlg, FolderBrowserDialog).SelectedPath = pfad
+                       CType(GetType(FolderBrowserDialog).GetField("okButton", priv).GetValue(dlg), Button).PerformClick()
+                   Else
+                       Return False
+                   End If
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>
+    ''' Runs the main window's start-screen setup again (buildStartScreen, as its load does), so that a licence flag a test
+    ''' has set (exportfunktion, glob_SQLSERVER) or put back takes effect; the title and the path boxes' widths stay as
+    ''' they were, and the licence panel that the refused licence shows again is hidden.
+    ''' </summary>
+    Friend Sub Startbild()
+        Dim frm As ZalmeTro.frmBestand = Main()
+        Run(Sub()
+                Dim titel As String = ZalmeTro.Baustein.header
+                Dim breite1 As Integer = Find(frm, "txtDB1").Width
+                Dim breite2 As Integer = Find(frm, "txtDB2").Width
+                frm.GetType.GetMethod("buildStartScreen", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, Nothing)
+                ZalmeTro.Baustein.header = titel
+                frm.Text = titel
+                Find(frm, "txtDB1").Width = breite1
+                Find(frm, "txtDB2").Width = breite2
+            End Sub)
+        Main()
+    End Sub
+
+    ''' <summary>Raises a control's event through its protected On... method, as Windows Forms does (OnKeyUp, OnDragDrop, ...).</summary>
+    Friend Sub Raise(control As Control, methode As String, e As EventArgs)
+        control.GetType.GetMethod(methode, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType}, Nothing).Invoke(control, {e})
+    End Sub
+
+    ''' <summary>
+    ''' Puts the settings back to those of a first start, also on disk (a test that closed the window saved its own), and
+    ''' opens a new main window on them, as the program starts it (hideLicence as in <see cref="Main"/>).
+    ''' </summary>
+    Friend Sub ErsterStart(Optional hideLicence As Boolean = True)
+        Dim frm As ZalmeTro.frmBestand = Main()
+        ZalmeTro.My.Settings.Reset()
+        Run(Sub() frm.Close())
+        ZalmeTro.My.Settings.Reset()
+        Main(hideLicence)
     End Sub
 
 End Module
