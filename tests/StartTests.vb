@@ -3,6 +3,8 @@ Public Class StartTests
 
     <Fact>
     Public Sub MainWindowOpensBehindLicencePanel()
+        ' A new window: an earlier test may have hidden the panel of the one it used.
+        Ui.ErsterStart(hideLicence:=False)
         Dim frm As ZalmeTro.frmBestand = Ui.Main(hideLicence:=False)
         Ui.Run(Sub()
                    Assert.StartsWith("QUALELIO Bestandsanalyse  Version ", frm.Text)
