@@ -29,7 +29,7 @@ Module auswAltersstruktur
                     sqlcrit = ""
                 End If
                 ' Single quotes in the name are doubled so it stays one SQL string literal.
-                sql = "Select count(*) as persnr, mid,gebdat from person where mid in(SELECT id FROM Mandant where mandantname='" & mandantVj.Replace("'", "''") & "'" & sqlcrit & ") group by gebdat,mid"
+                sql = "Select count(*) as persnr, mid,gebdat from person where mid in(SELECT id FROM Mandant where " & displayMember & "='" & mandantVj.Replace("'", "''") & "'" & sqlcrit & ") group by gebdat,mid"
             End If
             mds = New clsMultiDS(sql, "Person", connVJ, False, Nothing, False)
             tabVj = mds.get_DataTable("Person")
@@ -60,7 +60,7 @@ Module auswAltersstruktur
                 Else
                     sqlcrit = ""
                 End If
-                sql = "Select count(*) as persnr, mid,gebdat from person where mid in(SELECT id FROM Mandant where mandantname='" & mandantAkt.Replace("'", "''") & "'" & sqlcrit & ") group by gebdat,mid"
+                sql = "Select count(*) as persnr, mid,gebdat from person where mid in(SELECT id FROM Mandant where " & displayMember & "='" & mandantAkt.Replace("'", "''") & "'" & sqlcrit & ") group by gebdat,mid"
             End If
             mds = New clsMultiDS(sql, "Person", connAkt, False, Nothing, False)
             tabVj = mds.get_DataTable("Person")

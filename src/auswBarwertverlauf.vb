@@ -29,7 +29,7 @@ Module auswBarwertverlauf
                 sql = "SELECT sum(bwg) as bwg,sum(twg) as twg,Stichtag FROM persTW " & _
                         "WHERE Persid in" & _
                         "(SELECT id FROM person " & _
-                        "where mid in(SELECT id FROM Mandant where mandantname='" & mandantVj.Replace("'", "''") & "')) group by Stichtag"
+                        "where mid in(SELECT id FROM Mandant where " & displayMember & "='" & mandantVj.Replace("'", "''") & "')) group by Stichtag"
 
             End If
             mds = New clsMultiDS(sql, "persTW", connVJ, False, Nothing, False)
@@ -61,7 +61,7 @@ Module auswBarwertverlauf
                 sql = "SELECT sum(bwg) as bwg,sum(twg) as twg,Stichtag FROM persTW " & _
                        "WHERE Persid in" & _
                        "(SELECT id FROM person " & _
-                       "where mid in(SELECT id FROM Mandant where mandantname='" & mandantAkt.Replace("'", "''") & "')) group by Stichtag"
+                       "where mid in(SELECT id FROM Mandant where " & displayMember & "='" & mandantAkt.Replace("'", "''") & "')) group by Stichtag"
             End If
             mds = New clsMultiDS(sql, "persTW", connAkt, False, Nothing, False)
             tabVj = mds.get_DataTable("persTW")

@@ -27,27 +27,27 @@ Module auswBesonderheiten
 
             End If
 
-            If Baustein.frmMain.clbPersonengruppe.CheckedItems.Contains(Baustein.frmMain.clbPersonengruppe.Items(2).ToString) Then
+            If Baustein.frmMain.clbPersonengruppe.CheckedItems.Contains(Baustein.frmMain.clbPersonengruppe.Items(3).ToString) Then
 
                 ds = check(connVj, connAkt, mandantVj, mandantAkt, "Rentner(in)", "Rentner", ds, vj, akt)
 
             End If
 
-            ' List entry 2 drives both "Rentner(in)" and "Versorgungsempfänger", so ticking it
+            ' List entry 3 (Rentner) drives both "Rentner(in)" and "Versorgungsempfänger", so ticking it
             ' runs both groups.
-            If Baustein.frmMain.clbPersonengruppe.CheckedItems.Contains(Baustein.frmMain.clbPersonengruppe.Items(2).ToString) Then
+            If Baustein.frmMain.clbPersonengruppe.CheckedItems.Contains(Baustein.frmMain.clbPersonengruppe.Items(3).ToString) Then
 
                 ds = check(connVj, connAkt, mandantVj, mandantAkt, "Versorgungsempfänger", "Versorgungsempfänger", ds, vj, akt)
 
             End If
 
-            If Baustein.frmMain.clbPersonengruppe.CheckedItems.Contains(Baustein.frmMain.clbPersonengruppe.Items(3).ToString) Then
+            If Baustein.frmMain.clbPersonengruppe.CheckedItems.Contains(Baustein.frmMain.clbPersonengruppe.Items(4).ToString) Then
 
                 ds = check(connVj, connAkt, mandantVj, mandantAkt, "Witwe(r)", "Witwen", ds, vj, akt)
 
             End If
 
-            If Baustein.frmMain.clbPersonengruppe.CheckedItems.Contains(Baustein.frmMain.clbPersonengruppe.Items(4).ToString) Then
+            If Baustein.frmMain.clbPersonengruppe.CheckedItems.Contains(Baustein.frmMain.clbPersonengruppe.Items(2).ToString) Then
 
                 ds = check(connVj, connAkt, mandantVj, mandantAkt, "Invalide", "Invalide", ds, vj, akt)
 

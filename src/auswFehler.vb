@@ -20,28 +20,28 @@ Module auswFehler
                 ds = doAuswFehlerAkt(connVj, connAkt, mandantVj, mandantAkt, "ehem. Aktive(r)", "ehemalig Aktive", ds, vj, akt)
             End If
 
-            If Baustein.frmMain.clbPersonengruppe.CheckedItems.Contains(Baustein.frmMain.clbPersonengruppe.Items(2).ToString) Then
+            If Baustein.frmMain.clbPersonengruppe.CheckedItems.Contains(Baustein.frmMain.clbPersonengruppe.Items(3).ToString) Then
 
                 ds = doAuswFehlerAkt(connVj, connAkt, mandantVj, mandantAkt, "Rentner(in)", "Rentner", ds, vj, akt)
 
             End If
 
-            ' As in auswBesonderheiten, list entry 2 covers both "Rentner(in)" and
+            ' As in auswBesonderheiten, list entry 3 (Rentner) covers both "Rentner(in)" and
             ' "Versorgungsempfänger".
-            If Baustein.frmMain.clbPersonengruppe.CheckedItems.Contains(Baustein.frmMain.clbPersonengruppe.Items(2).ToString) Then
+            If Baustein.frmMain.clbPersonengruppe.CheckedItems.Contains(Baustein.frmMain.clbPersonengruppe.Items(3).ToString) Then
 
                 ds = doAuswFehlerAkt(connVj, connAkt, mandantVj, mandantAkt, "Versorgungsempfänger", "Versorgungsempfänger", ds, vj, akt)
 
             End If
 
-            If Baustein.frmMain.clbPersonengruppe.CheckedItems.Contains(Baustein.frmMain.clbPersonengruppe.Items(3).ToString) Then
+            If Baustein.frmMain.clbPersonengruppe.CheckedItems.Contains(Baustein.frmMain.clbPersonengruppe.Items(4).ToString) Then
 
                 ds = doAuswFehlerAkt(connVj, connAkt, mandantVj, mandantAkt, "Witwe(r)", "Witwen", ds, vj, akt)
 
             End If
 
 
-            If Baustein.frmMain.clbPersonengruppe.CheckedItems.Contains(Baustein.frmMain.clbPersonengruppe.Items(4).ToString) Then
+            If Baustein.frmMain.clbPersonengruppe.CheckedItems.Contains(Baustein.frmMain.clbPersonengruppe.Items(2).ToString) Then
 
                 ds = doAuswFehlerAkt(connVj, connAkt, mandantVj, mandantAkt, "Invalide", "Invalide", ds, vj, akt)
 

@@ -23,7 +23,7 @@ Module auswPersonenbewegung
         If colPersonCaption Is Nothing Then fillColCaption()
         Try
 
-            ' Items(2) runs both the Rentner and the Versorgungsempfänger pass. Every pass appends
+            ' Items(3), Rentner, runs both the Rentner and the Versorgungsempfänger pass. Every pass appends
             ' to the same ds, so the order of these calls is the order of the result rows.
             If frmMain.clbPersonengruppe.CheckedItems.Contains(frmMain.clbPersonengruppe.Items(0).ToString) Then
                 ds = auswPersBewPG(connVJ, connAkt, mandantVj, mandantAkt, "Aktive(r)", "Aktive", ds)
@@ -31,16 +31,16 @@ Module auswPersonenbewegung
             If frmMain.clbPersonengruppe.CheckedItems.Contains(frmMain.clbPersonengruppe.Items(1).ToString) Then
                 ds = auswPersBewPG(connVJ, connAkt, mandantVj, mandantAkt, "ehem. Aktive(r)", "ehemalig Aktive", ds)
             End If
-            If frmMain.clbPersonengruppe.CheckedItems.Contains(frmMain.clbPersonengruppe.Items(2).ToString) Then
+            If frmMain.clbPersonengruppe.CheckedItems.Contains(frmMain.clbPersonengruppe.Items(3).ToString) Then
                 ds = auswPersBewPG(connVJ, connAkt, mandantVj, mandantAkt, "Rentner(in)", "Rentner", ds)
             End If
-            If frmMain.clbPersonengruppe.CheckedItems.Contains(frmMain.clbPersonengruppe.Items(2).ToString) Then
+            If frmMain.clbPersonengruppe.CheckedItems.Contains(frmMain.clbPersonengruppe.Items(3).ToString) Then
                 ds = auswPersBewPG(connVJ, connAkt, mandantVj, mandantAkt, "Versorgungsempfänger", "Versorgungsempfänger", ds)
             End If
-            If frmMain.clbPersonengruppe.CheckedItems.Contains(frmMain.clbPersonengruppe.Items(3).ToString) Then
+            If frmMain.clbPersonengruppe.CheckedItems.Contains(frmMain.clbPersonengruppe.Items(4).ToString) Then
                 ds = auswPersBewPG(connVJ, connAkt, mandantVj, mandantAkt, "Witwe(r)", "Witwen", ds)
             End If
-            If frmMain.clbPersonengruppe.CheckedItems.Contains(frmMain.clbPersonengruppe.Items(4).ToString) Then
+            If frmMain.clbPersonengruppe.CheckedItems.Contains(frmMain.clbPersonengruppe.Items(2).ToString) Then
                 ds = auswPersBewPG(connVJ, connAkt, mandantVj, mandantAkt, "Invalide", "Invalide", ds)
             End If
             If frmMain.clbPersonengruppe.CheckedItems.Contains(frmMain.clbPersonengruppe.Items(5).ToString) Then

@@ -33,4 +33,6 @@ INSERT INTO RechengrundlagenAllgemein (Stichtag, BilMon, BundesLand, SVAnrechEUR
   ('2023-12-31', 12, 'Niedersachsen', 0, 0, 100, 'pauschal', '67', '62', 18, 12, 0);
 INSERT INTO Rechengrundlagen (Bewertungsverfahren, RechnungsZinsVers, FBegGrundlage, Richttafel, Rententrend, Gehaltstrend, TrendMitDynamik, flukPension, flEndAlter, flWert, FluktuationVariante) VALUES
   ('HGB Teilwertverfahren', 1.82, 'Diensteintritt', 'Heubeck 2018 G', 2.0, 2.5, 1, 0, 0, 0, '');
-INSERT INTO Prognose (gueltig, aktive, la, wert) VALUES ('2023-12-31', 1, 0, 2.5), ('2023-12-31', 0, 1, 2.0);
+INSERT INTO Prognose (gueltig, aktive, la, wert, abStichtag) VALUES ('2022-12-31', 1, 0, 1.5, 1), ('2023-12-31', 1, 1, 2.5, 1);
+-- Added for the analyses: projected values of Albers, Anna for the history of the provision (BWVerlauf).
+INSERT INTO PersTW (PersId, Stichtag, bwg, twg) VALUES (1, '2024-12-31', 420000, 370000), (1, '2025-12-31', 440000, 390000);

@@ -34,4 +34,6 @@ INSERT INTO RechengrundlagenAllgemein (Stichtag, BilMon, BundesLand, SVAnrechEUR
   ('2024-12-31', 12, 'Niedersachsen', 0, 0, 100, 'pauschal', '67', '62', 18, 12, 0);
 INSERT INTO Rechengrundlagen (Bewertungsverfahren, RechnungsZinsVers, FBegGrundlage, Richttafel, Rententrend, Gehaltstrend, TrendMitDynamik, flukPension, flEndAlter, flWert, FluktuationVariante) VALUES
   ('HGB Teilwertverfahren', 1.90, 'Diensteintritt', 'Heubeck 2018 G', 2.0, 3.0, 1, 0, 0, 0, '');
-INSERT INTO Prognose (gueltig, aktive, la, wert) VALUES ('2024-12-31', 1, 0, 3.0), ('2024-12-31', 0, 1, 2.0);
+INSERT INTO Prognose (gueltig, aktive, la, wert, abStichtag) VALUES ('2023-12-31', 1, 0, 3.0, 0), ('2024-12-31', 0, 1, 2.0, 0);
+-- Added for the analyses: projected values of Albers, Anna for the history of the provision (BWVerlauf).
+INSERT INTO PersTW (PersId, Stichtag, bwg, twg) VALUES (1, '2025-12-31', 470000, 420000);
