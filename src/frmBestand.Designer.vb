@@ -607,7 +607,7 @@ Partial Class frmBestand
         Me.txtZukuenftigeRentner.Name = "txtZukuenftigeRentner"
         Me.txtZukuenftigeRentner.Size = New System.Drawing.Size(28, 24)
         Me.txtZukuenftigeRentner.TabIndex = 26
-        Me.txtZukuenftigeRentner.Text = "5"
+        Me.txtZukuenftigeRentner.Text = My.MySettings.Default.txtJahreZukuenftigeRentner
         '
         'clbOptionen
         '
@@ -659,7 +659,7 @@ Partial Class frmBestand
         Me.txtSchwelle.Name = "txtSchwelle"
         Me.txtSchwelle.Size = New System.Drawing.Size(28, 24)
         Me.txtSchwelle.TabIndex = 22
-        Me.txtSchwelle.Text = "5"
+        Me.txtSchwelle.Text = My.MySettings.Default.txtBesonderheiten
         '
         'Label10
         '

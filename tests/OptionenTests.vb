@@ -35,6 +35,8 @@ Public Class OptionenTests
 
                        Klicken(Liste(frm, "clbPersonengruppe"), 2, False)
                        frm.txtVerlaufRueckstellung.Text = "3"
+                       frm.txtSchwelle.Text = "250"
+                       frm.txtZukuenftigeRentner.Text = "7"
                        frm.chkAnonymisieren.Checked = True
                        Klicken(analysen, 0, False)
                        Klicken(analysen, 11, False)
@@ -51,6 +53,8 @@ Public Class OptionenTests
                        Assert.Equal("0,1,3,4,5,6", Angehakt(Liste(frm, "clbPersonengruppe")))
                        Assert.Equal("1,2,3,4,5,6,7,8,9,10,12,13,14,15,16", Angehakt(Liste(frm, "clbOptionen")))
                        Assert.Equal("3", frm.txtVerlaufRueckstellung.Text)
+                       Assert.Equal("250", frm.txtSchwelle.Text)
+                       Assert.Equal("7", frm.txtZukuenftigeRentner.Text)
                        Assert.True(frm.txtZukuenftigeRentner.Enabled)
                        Assert.True(frm.chkAnonymisieren.Checked)
                        Assert.Equal(New Drawing.Rectangle(30, 40, 1100, 990), frm.Bounds)
