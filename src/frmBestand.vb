@@ -237,8 +237,10 @@ Friend Class frmBestand
         Dim db2 As String = (New System.IO.FileInfo(commandLineArgs(2))).FullName
         If db1 <> "" Then Me.txtDB1.Text = db1
         If db2 <> "" Then Me.txtDB2.Text = db2
-        Me.cmbMandant1.Text = My.Settings.mandant1
-        Me.cmbMandant2.Text = My.Settings.mandant2
+        ' Loading the clients below selects each list's first one, which overwrites the saved clients,
+        ' so they are chosen again once the lists are filled.
+        Dim mandant1 As String = My.Settings.mandant1
+        Dim mandant2 As String = My.Settings.mandant2
         Me.optBestand.Checked = My.Settings.useBestand
         Me.optMandantName.Checked = Not My.Settings.useBestand
         Me.chkNurBW.Checked = My.Settings.useBW
@@ -249,6 +251,8 @@ Friend Class frmBestand
         Me.cmbMandantSelect.Items.Add("Name")
         Me.cmbMandantSelect.Items.Add("Nummer")
         Me.cmbMandantSelect.SelectedIndex = 0
+        Me.cmbMandant1.Text = mandant1
+        Me.cmbMandant2.Text = mandant2
 
     End Sub
     Private Sub savePersonengruppe()
