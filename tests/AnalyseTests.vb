@@ -162,6 +162,20 @@ Public Class AnalyseTests
     End Sub
 
     <Fact>
+    Public Sub VorlagenEinesNorrerio5Bestands()
+        ' The earlier inventory as NORRERIO 5: its template BilMoG (aktVorlage) with its bases in RGVorlagen.
+        Dim n5 As String = Inventar.Erzeuge("norrerio5_2023.mdb", "bestand2023.sql",
+            "DELETE FROM Syspar WHERE Code = 'aktVorlage60'; INSERT INTO Syspar (Code, Wert) VALUES ('aktVorlage', 'BilMoG'); " &
+            "INSERT INTO RGVorlagen (Vorlage, Code, Wert) VALUES ('BilMoG', 'RechnungsZinsVers', '1.5'), ('BilMoG', 'FBegGrundlage', 'Diensteintritt');")
+        Dim ds As ZalmeTro.ds = Auswerten(n5, Bestaende()(1), {3})
+        Dim rg As String() = Zeilen(ds, "Rechengrundlagen", "parameter", "vj", "akt")
+        Assert.Equal("Bewertungsverfahren|BilMoG|HGB Teilwertverfahren", rg.First)
+        Assert.Contains("Zins %|1.5|1.9", rg)
+        ' BilMoG values with present values (Barwert); the later template follows the check box (off).
+        Assert.Equal({"useBWAkt|False", "useBWVj|True"}, Zeilen(ds, "syspar", "code", "wert").Skip(4))
+    End Sub
+
+    <Fact>
     Public Sub PersonengruppenFiltern()
         Dim db As String() = Bestaende()
         ' Without "Rentner" (item 3) no pensioner is looked at; widows still are.
