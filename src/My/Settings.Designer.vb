@@ -473,7 +473,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("1000")>
+         Global.System.Configuration.DefaultSettingValueAttribute("5")>
         Public Property txtBesonderheiten() As String
             Get
                 Return CType(Me("txtBesonderheiten"), String)
