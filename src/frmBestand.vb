@@ -974,6 +974,7 @@ Friend Class frmBestand
         dropFileName = myFiles(0)
         If isHPRDB(dropFileName) Then
             txtDB1.Text = dropFileName
+            fillCmbMandanten()
         End If
 
     End Sub
@@ -1040,6 +1041,7 @@ Friend Class frmBestand
         dropFileName = myFiles(0)
         If isHPRDB(dropFileName) Then
             txtDB2.Text = dropFileName
+            fillCmbMandanten()
         End If
 
     End Sub

@@ -34,7 +34,7 @@ Public Class DatenTests
 
     ''' <summary>
     ''' Bestand 1 by drag and drop, Bestand 2 by the browse button's file dialog: the client lists fill by Name, then by
-    ''' Nummer; both paths typed the other way round (validated on leaving the box) swap the lists.
+    ''' Nummer; both paths typed the other way round (validated on leaving the box) swap the lists; a drop onto Bestand 2 refills its list.
     ''' </summary>
     <Fact>
     Public Sub BestaendeWaehlenUndMandantenListen()
@@ -64,6 +64,9 @@ Public Class DatenTests
                    Tippen(Text("txtDB2"), db(0))
                    Assert.Equal("100;200;400", Liste("cmbMandant1"))
                    Assert.Equal("100;200;300", Liste("cmbMandant2"))
+                   ' Abgelegt auf Bestand 2: dessen Liste zeigt den abgelegten Bestand
+                   Assert.Equal(DragDropEffects.Move, Ablegen(Text("txtDB2"), db(1)))
+                   Assert.Equal("100;200;400", Liste("cmbMandant2"))
                End Sub)
         Assert.Empty(Ui.Messages)
     End Sub
