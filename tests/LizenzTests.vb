@@ -62,6 +62,7 @@ Public Class LizenzTests
                        Ui.Find(frm, "txtDB1").Text = db(0)
                        Ui.Find(frm, "txtDB2").Text = db(1)
                        CType(Ui.Find(frm, "optMandantName"), RadioButton).Checked = True
+                       CType(Ui.Find(frm, "cmbMandantSelect"), ComboBox).SelectedIndex = 0
                        CType(Ui.Find(frm, "cmbMandant1"), ComboBox).SelectedIndex = 1
                        CType(Ui.Find(frm, "cmbMandant2"), ComboBox).SelectedIndex = 2
                        Ui.Member(Of ToolStripMenuItem)(frm, "mnuLizenz").PerformClick()
