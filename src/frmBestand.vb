@@ -1268,17 +1268,18 @@ Friend Class frmBestand
                     Dim con2 As clsConn = dbVergleich.privConn2
 
                     Dim displayMem As String
+                    ' The files are named after the column the client picker shows, as the lists do.
                     If Me.cmbMandantSelect.Text = "Name" Then
-                        displayMem = "mitglied"
-                    Else
                         displayMem = "MandantName"
+                    Else
+                        displayMem = "mitglied"
                     End If
 
                     Dim mn As clsMultiDS = New clsMultiDS("Select " + displayMem + " from mandant order by " + displayMem, "mandant", dbVergleich.privConn1)
                     Dim dt As DataTable = mn.DataTable("mandant")
                     Dim row As DataRow
                     For Each row In dt.Rows
-                        mandanten.Add(row(displayMem).ToString, row(displayMem).ToString)
+                        If Not mandanten.Contains(row(displayMem).ToString) Then mandanten.Add(row(displayMem).ToString, row(displayMem).ToString)
                     Next
                     mn = New clsMultiDS("Select " + displayMem + " from mandant order by " + displayMem, "mandant", dbVergleich.privConn2)
                     dt = mn.DataTable("mandant")
@@ -1287,6 +1288,7 @@ Friend Class frmBestand
 
                     Next
 
+                    Dim listDisplay As String = dbVergleich.displayMember
                     Try
                         screenwait(True)
 
@@ -1321,7 +1323,8 @@ Friend Class frmBestand
                                     If dt.Rows.Count = 1 Then
                                         Dim db1Mandant2 As String = dt.Rows(0)("MandantName")
                                         ' doAuswertungMandant receives MandantName values here,
-                                        ' whatever the list showed.
+                                        ' whatever the list showed. Finally sets the lists'
+                                        ' column back for the next analysis.
                                         dbVergleich.displayMember = "MandantName"
                                         Me.globDS = dbVergleich.doAuswertungMandant(Me.txtDB1.Text, Me.txtDB2.Text, db1Mandant1, db1Mandant2, Me.chkNurBW.Checked)
 
@@ -1349,6 +1352,7 @@ Friend Class frmBestand
                     Catch ex As Exception
                         MsgBox(ex.Message)
                     Finally
+                        dbVergleich.displayMember = listDisplay
                         screenwait(False)
                     End Try
                     frmMain.lblnfo.Text = "Fertig"

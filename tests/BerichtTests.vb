@@ -58,34 +58,51 @@ Public Class BerichtTests
         Assert.Equal(4, MiniExcel.Query(xlsx, True, "Mandant").Count())
     End Sub
 
+    ''' <summary>
+    ''' The PDFs are named after the column the client picker shows. Bestand 1 holds two more clients with one number and
+    ''' names differing only in case (each value is exported once, if at all); an analysis of clients chosen by number
+    ''' after the export still finds them.
+    ''' </summary>
     <Fact>
     Public Sub MenuExportSchreibtJeGemeinsamenMandantenEinPdf()
         Dim frm As ZalmeTro.frmBestand = Vorbereiten("", 1, 2)
+        Inventar.Sqlite(Ui.Eval(Function() Ui.Find(frm, "txtDB1").Text), "INSERT INTO Mandant (id, MandantName, Mitglied) VALUES (5, 'Dorf Eins', '500'), (6, 'DORF EINS', '500');")
         Dim ordner As String = Path.Combine(Inventar.Ordner, "pdf")
-        If Directory.Exists(ordner) Then Directory.Delete(ordner, True)
-        Directory.CreateDirectory(ordner)
         Dim menu As ToolStripMenuItem = Ui.Eval(Function() Ui.Member(Of ToolStripMenuItem)(frm, "mnuExport"))
         Assert.False(Ui.Eval(Function() menu.Enabled))
+        Dim dateien As New List(Of String())
         exportfunktion = True
         Try
             Ui.Startbild()
             Ui.ClearMessages()
-            Ui.DialogHandler = Ui.Waehle(ordner)
-            Ui.Run(Sub()
-                       CType(Ui.Find(frm, "cmbMandantSelect"), ComboBox).SelectedIndex = 0
-                       menu.PerformClick()
-                   End Sub)
+            ' Name as a whole-inventory comparison, then Nummer with the clients chosen by number
+            For Each auswahl As Integer In {0, 1}
+                If Directory.Exists(ordner & auswahl) Then Directory.Delete(ordner & auswahl, True)
+                Directory.CreateDirectory(ordner & auswahl)
+                Ui.DialogHandler = Ui.Waehle(ordner & auswahl)
+                Ui.Run(Sub()
+                           CType(Ui.Find(frm, "optMandantName"), RadioButton).Checked = auswahl = 1
+                           CType(Ui.Find(frm, "cmbMandantSelect"), ComboBox).SelectedIndex = auswahl
+                           menu.PerformClick()
+                       End Sub)
+                dateien.Add(Directory.GetFiles(ordner & auswahl).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f).ToArray())
+            Next
         Finally
             exportfunktion = False
             Ui.Startbild()
         End Try
         Assert.Empty(Ui.Messages)
-        Assert.Equal({"100.pdf", "200.pdf"}, Directory.GetFiles(ordner).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
-        Using pdf As PdfDocument = PdfDocument.Open(Path.Combine(ordner, "100.pdf"))
+        Assert.Equal({"Gemeinde Bedorf.pdf", "Stadt Adorf.pdf"}, dateien(0))
+        Assert.Equal({"100.pdf", "200.pdf"}, dateien(1))
+        Using pdf As PdfDocument = PdfDocument.Open(Path.Combine(ordner & "1", "100.pdf"))
             Dim text As String = String.Join(" ", pdf.GetPages().Select(Function(seite) seite.Text))
             Assert.Contains("Adorf", text)
             Assert.DoesNotContain("Bedorf", text)
         End Using
+        Ui.Click("cmdAuswerten")
+        Assert.Empty(Ui.Messages)
+        Assert.Equal("100", Ui.Eval(Function() Ui.Find(frm, "cmbMandant1").Text))
+        Assert.Contains("Tabelle Mandant (", Ui.Eval(Function() frm.frxViewer.angezeigterText))
     End Sub
 
     <Fact>
