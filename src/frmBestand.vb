@@ -819,10 +819,15 @@ Friend Class frmBestand
             End Select
 
 
+            ' The path boxes' width from the first call (the designer's), so that a later call, after a
+            ' licence is entered, sets them anew instead of widening them again.
+            Static pathWidth As Integer = txtDB2.Width
             If sqlServer.hasGlobSQLServer Then
 
                 Me.cmdSQLServer1.Visible = True
                 Me.cmdSQLServer2.Visible = True
+                txtDB2.Width = pathWidth
+                txtDB1.Width = txtDB2.Width
             Else
 
                 Me.cmdSQLServer1.Visible = False
@@ -830,7 +835,7 @@ Friend Class frmBestand
 
                 ' Without SQL Server support both path boxes take the space of the hidden buttons.
                 ' Example: 257 + 69 = 326 pixels.
-                txtDB2.Width += cmdSQLServer1.Width
+                txtDB2.Width = pathWidth + cmdSQLServer1.Width
                 txtDB1.Width = txtDB2.Width
 
             End If
@@ -841,6 +846,8 @@ Friend Class frmBestand
         Catch ex As Exception
         Finally
             Me.Cursor = Cursors.Default
+            ' A later call starts again from the plain title, so the version is added once.
+            header = header.Split({" - DEMOVERSION - ", "  Version "}, StringSplitOptions.None)(0)
             If isDemoLizenz Then
                 header &= " - DEMOVERSION - " + String.Format("Version {0}", My.Application.Info.Version.ToString)
             Else

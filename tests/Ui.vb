@@ -153,21 +153,12 @@ Friend Module Ui
 
     ''' <summary>
     ''' Runs the main window's start-screen setup again (buildStartScreen, as its load does), so that a licence flag a test
-    ''' has set (exportfunktion, glob_SQLSERVER) or put back takes effect; the title and the path boxes' widths stay as
-    ''' they were, and the licence panel that the refused licence shows again is hidden.
+    ''' has set (exportfunktion, glob_SQLSERVER) or put back takes effect; the licence panel that the refused licence
+    ''' shows again is hidden.
     ''' </summary>
     Friend Sub Startbild()
         Dim frm As ZalmeTro.frmBestand = Main()
-        Run(Sub()
-                Dim titel As String = ZalmeTro.Baustein.header
-                Dim breite1 As Integer = Find(frm, "txtDB1").Width
-                Dim breite2 As Integer = Find(frm, "txtDB2").Width
-                frm.GetType.GetMethod("buildStartScreen", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, Nothing)
-                ZalmeTro.Baustein.header = titel
-                frm.Text = titel
-                Find(frm, "txtDB1").Width = breite1
-                Find(frm, "txtDB2").Width = breite2
-            End Sub)
+        Run(Sub() frm.GetType.GetMethod("buildStartScreen", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, Nothing))
         Main()
     End Sub
 
