@@ -166,7 +166,7 @@ Friend Module ExcelExport
         Dim headerText As New System.Text.StringBuilder
         Dim col As DataColumn
         Dim row As DataRow
-        ' Any error is skipped and the next statement runs.
+        ' An error while building the text is skipped and the next statement runs.
         On Error Resume Next
         If withHeader Then
             For Each col In dt.Columns
@@ -183,6 +183,9 @@ Friend Module ExcelExport
             Next
             headerText.Append(vbNewLine)
         Next
+        ' A clipboard that cannot be set (busy, or no text at all) goes to the caller's message, so
+        ' the caller does not paste what the clipboard held before.
+        On Error GoTo 0
         My.Computer.Clipboard.SetText(headerText.ToString)
     End Sub
 End Module

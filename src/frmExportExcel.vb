@@ -32,29 +32,30 @@ Friend Class frmExportExcel
         End If
     End Function
     Private Function getExcelDest(ByVal InitialDirectory As String) As String
-        Dim diaDoc As New SaveFileDialog
         Dim usersTitle As String
-        With diaDoc
-            usersTitle = .Title
-            .InitialDirectory = InitialDirectory
-            .Title = header & " Excel"
-            ' CheckFileExists on a save dialog forces the user to pick an existing workbook.
-            ' OverwritePrompt is off because overwriting is expected.
-            .CheckFileExists = True
-            If txtExcelFile.Text.Length > 0 Then
-                .InitialDirectory = Path.GetDirectoryName(txtExcelFile.Text)
-            End If
-            .Filter = "Microsoft Excel (*.xls;*.csv;*.xlsx)|*.xls;*.csv;*.xlsx"
-            .CreatePrompt = False
-            .OverwritePrompt = False
+        Using diaDoc As New SaveFileDialog
+            With diaDoc
+                usersTitle = .Title
+                .InitialDirectory = InitialDirectory
+                .Title = header & " Excel"
+                ' CheckFileExists on a save dialog forces the user to pick an existing workbook.
+                ' OverwritePrompt is off because overwriting is expected.
+                .CheckFileExists = True
+                If txtExcelFile.Text.Length > 0 Then
+                    .InitialDirectory = Path.GetDirectoryName(txtExcelFile.Text)
+                End If
+                .Filter = "Microsoft Excel (*.xls;*.csv;*.xlsx)|*.xls;*.csv;*.xlsx"
+                .CreatePrompt = False
+                .OverwritePrompt = False
 
-            If .ShowDialog = DialogResult.Cancel Then
-                Return txtExcelFile.Text
-            Else
-                getExcelDest = .FileName
-            End If
-            .Title = usersTitle
-        End With
+                If .ShowDialog = DialogResult.Cancel Then
+                    Return txtExcelFile.Text
+                Else
+                    getExcelDest = .FileName
+                End If
+                .Title = usersTitle
+            End With
+        End Using
     End Function
 
 
@@ -121,11 +122,12 @@ Friend Class frmExportExcel
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, header)
         Finally
             Me.Enabled = True
         End Try
-        ' Exceptions are swallowed, so any failure also ends here and closes the dialog. workSheet
-        ' may then still be Nothing.
+        ' Any failure, shown above, also ends here and closes the dialog. workSheet may then still
+        ' be Nothing.
         Me.Close()
 
     End Sub
@@ -213,6 +215,7 @@ Friend Class frmExportExcel
             wb = Nothing
             Exit Sub
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, header)
         Finally
             Me.Enabled = True
         End Try
