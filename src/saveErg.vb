@@ -37,7 +37,7 @@ Module saveErg
                 Else
                     Try
                         ' A table that cannot be loaded from the destination is skipped here
-                        ' without a message.
+                        ' without a message; when saving, saveTable names it.
                         mds.Add("select * from " & dt.TableName, dt.TableName, , , True)
                     Catch ex As Exception
 
@@ -65,6 +65,8 @@ Module saveErg
 
         Dim dt As DataTable = mds.DataTable(tableName)
         Dim dtSource As DataTable = ds.Tables(tableName)
+        ' A table the destination lacks is named and left out, so the other tables are still saved.
+        If dt Is Nothing Then MsgBox("Tabelle '" & tableName & "' fehlt in der Zieldatenbank", MsgBoxStyle.Exclamation, header) : Exit Sub
 
         For Each drSource In dtSource.Rows
             drDest = dt.NewRow
