@@ -114,10 +114,11 @@ Public Class Bayern
         End If
     End Function
     ''' <summary>
-    ''' Firefighter base years: 60 before 1958, otherwise 61.
+    ''' Firefighter base years: 60 before 1958, 61 up to 1963 and 62 from 1964.
     ''' </summary>
     Private Function getJahreEAFWB(ByVal gebjahr As Integer) As Integer
         If gebjahr < 1958 Then Return 60
+        If gebjahr > 1963 Then Return 62
         Return 61
     End Function
     ''' <summary>
@@ -219,7 +220,7 @@ Public Class Bayern
     End Function
 
     Function mindestAlter45() As Integer Implements Bundesland.mindestAlter45
-        Return 45
+        Return 65
     End Function
 
 #End Region

@@ -71,6 +71,12 @@ Public Class BundeslandTests
         Assert.Equal(#6/1/2026#, sa.getRentenEintrittsDatumEcht(geb, "", False))
         Assert.Equal(#4/1/2020#, sa.getRentenEintrittsDatumEcht(geb, "Feuerwehrzulage", False))
         Assert.Equal({65, 66, 67}, {sa.getRentenEintrittsDatumGerundet(#6/1/1956#), sa.getRentenEintrittsDatumGerundet(#3/15/1962#), sa.getRentenEintrittsDatumGerundet(#1/1/1963#)})
+        ' Firefighters born from 1964 retire at 62 (1963: 61 years 10 months); 45 service years from the age of 17 allow
+        ' retirement at 65, not at 62.
+        For Each land As ZalmeTro.Bundesland In {New ZalmeTro.BadenWuerttemberg, New ZalmeTro.Bayern, New ZalmeTro.Berlin, New ZalmeTro.Brandenburg, New ZalmeTro.Bremen}
+            Assert.Equal(#4/1/2026#, land.getRentenEintrittsDatumEcht(#3/15/1964#, "Feuerwehrzulage", False))
+            Assert.Equal(65, ZalmeTro.auswZukuenftigeRentner.getRente45Dienstjahre(CStr(#9/1/1979#), CStr(#3/15/1962#), 67, False, 0, Nothing, ZalmeTro.auswZukuenftigeRentner.GRUPPE_AKTIVE, "", True, land, True))
+        Next
     End Sub
 
 End Class
