@@ -7,16 +7,18 @@ Module Settings
     Friend Property norrerio5ApplicationPath() As String
         Get
             ' Prefers the norrerio6ApplicPath value and falls back to norrerio5ApplicPath only when the
-            ' first one is missing or empty.
+            ' first one is missing or empty. Without the key the path is "".
             Dim subKey As String = "Software\Qualelio Information GmbH\Pensionsrückstellung V.5\Application"
-            Dim hkKey As RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey(subKey, True)
-            Dim s As String = CStr(hkKey.GetValue("norrerio6ApplicPath"))
-            If s <> "" Then
-                Return s
+            Using hkKey As RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey(subKey)
+                If hkKey Is Nothing Then Return ""
+                Dim s As String = CStr(hkKey.GetValue("norrerio6ApplicPath"))
+                If s <> "" Then
+                    Return s
 
-            Else
-                Return CStr(hkKey.GetValue("norrerio5ApplicPath"))
-            End If
+                Else
+                    Return CStr(hkKey.GetValue("norrerio5ApplicPath"))
+                End If
+            End Using
 
         End Get
         Set(value As String)
