@@ -101,8 +101,8 @@ Module Baustein
             End If
         End If
 
-        ' Any value that IsNumeric rejects is replaced by "5.5".
-        If Not IsNumeric(maxNORRERIOVersion) Then
+        ' No version found, or one that does not read as a dotted version, is replaced by "5.5".
+        If Not Version.TryParse(maxNORRERIOVersion, Nothing) Then
             maxNORRERIOVersion = "5.5"
         End If
         Return maxNORRERIOVersion

@@ -2,7 +2,8 @@ Imports Microsoft.Win32
 
 ''' <summary>
 ''' Job 10: with ZalmeTro.pdb in the start folder Ctrl+D shows and hides the two debug buttons; each starts NORRERIO
-''' (the stand-in stubs/Norrerio, its folder registered as the README says) with the other inventory.
+''' (the stand-in stubs/Norrerio, its folder registered as the README says) with the other inventory. Without its
+''' registry key the folder reads empty; a NORRERIO5.exe there gives its file version.
 ''' </summary>
 Public Class DebugTests
 
@@ -38,14 +39,26 @@ Public Class DebugTests
     Public Sub StrgDZeigtKnoepfeDieNorrerioStarten()
         Dim db As String() = Inventar.Bestaende()
         Dim ordner As String = NorrerioOrdner()
-        Dim vorher As Object
+        Dim vorher As Dictionary(Of String, Object)
         Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(schluessel)
-            vorher = key.GetValue("norrerio6ApplicPath")
-            key.SetValue("norrerio6ApplicPath", ordner)
+            vorher = key.GetValueNames.ToDictionary(Function(n) n, Function(n) key.GetValue(n))
         End Using
         Dim frm As ZalmeTro.frmBestand = Ui.Main()
         Dim strgD As Action = Sub() Ui.Raise(frm, "OnKeyUp", New KeyEventArgs(Keys.Control Or Keys.D))
         Try
+            ' Ohne den Schlüssel, wie auf einem neuen Rechner, ist der NORRERIO-Ordner leer.
+            Registry.CurrentUser.DeleteSubKeyTree(schluessel)
+            Assert.Equal("", ZalmeTro.Settings.norrerio5ApplicationPath)
+            ' Ein NORRERIO5.exe im Ordner gibt seine Dateiversion an.
+            Dim n5 As String = Directory.CreateDirectory(Path.Combine(Inventar.Ordner, "n5")).FullName
+            File.Copy(Path.Combine(ordner, "norrerio6.exe"), Path.Combine(n5, "NORRERIO5.exe"), True)
+            Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(schluessel)
+                key.SetValue("norrerio6ApplicPath", n5)
+            End Using
+            Assert.Equal(FileVersionInfo.GetVersionInfo(Path.Combine(n5, "NORRERIO5.exe")).FileVersion, ZalmeTro.Baustein.getNORRERIOVersion())
+            Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(schluessel)
+                key.SetValue("norrerio6ApplicPath", ordner)
+            End Using
             Ui.Run(Sub()
                        Assert.True(File.Exists("ZalmeTro.pdb"))
                        Ui.Find(frm, "txtDB1").Text = db(0)
@@ -73,7 +86,10 @@ Public Class DebugTests
                    End Sub)
         Finally
             Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(schluessel)
-                If vorher Is Nothing Then key.DeleteValue("norrerio6ApplicPath", False) Else key.SetValue("norrerio6ApplicPath", vorher)
+                key.DeleteValue("norrerio6ApplicPath", False)
+                For Each w As KeyValuePair(Of String, Object) In vorher
+                    key.SetValue(w.Key, w.Value)
+                Next
             End Using
         End Try
     End Sub
