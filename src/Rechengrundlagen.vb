@@ -92,8 +92,8 @@ Module rechengrundlagen
     End Function
 
     ''' <summary>
-    ''' Errors are swallowed, so dtRG and dtRGa keep their previous values, which is Nothing on the
-    ''' first call.
+    ''' An error is shown in a message, and dtRG and dtRGa keep their previous values, which is
+    ''' Nothing on the first call.
     ''' </summary>
     Friend Sub rgInit()
         Dim sqlRG, sqlRGa As String
@@ -116,7 +116,7 @@ Module rechengrundlagen
             dtRG = mdsVorlagen.DataTable("Rechengrundlagen")
             dtRGa = mdsVorlagen.DataTable("RechengrundlagenAllgemein")
         Catch ex As Exception
-
+            MsgBox("Die Rechengrundlagen können nicht geladen werden: " & ex.Message, MsgBoxStyle.Exclamation, header)
         End Try
     End Sub
 

@@ -227,12 +227,11 @@ Module Settings
                 End If
             Next
 
-            ' Failures during the load or the update are swallowed, so callers get no sign that
-            ' nothing was saved.
+            ' A failure during the load or the update is shown in a message.
             mDS.Update("Syspar")
 
         Catch ex As Exception
-
+            MsgBox("Die Systemparameter können nicht gespeichert werden: " & ex.Message, MsgBoxStyle.Exclamation, Baustein.header)
         End Try
 
         ' The connection is closed only if it was closed on entry, leaving a caller's open
@@ -269,7 +268,7 @@ Module Settings
             mDS.Update("Syspar")
 
         Catch ex As Exception
-
+            MsgBox("Der Systemparameter " & name & " kann nicht gespeichert werden: " & ex.Message, MsgBoxStyle.Exclamation, Baustein.header)
         End Try
         If alreadyOpen Then Exit Sub
         If Not norrerio5Conn.isClosed Then norrerio5Conn.CloseConn()

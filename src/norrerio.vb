@@ -55,7 +55,7 @@ Fehler:
 		Dim dtSyspar As DataTable
 
 		Try
-			mdsSP = New clsMultiDS("Select * from Syspar where Code='" & codeAktVorlage & "'", "Syspar",
+			mdsSP = New clsMultiDS("Select * from Syspar where Code='" & codeAktVorlage & "' or Code='" & defVorlage & "'", "Syspar",
 								   cn)
 			Try
 				dtSyspar = mdsSP.get_DataTable("Syspar")
@@ -78,6 +78,8 @@ Fehler:
 		Catch
 		End Try
 
+		' A Syspar table that could not be read leaves dr Nothing: the fixed name stands for it too.
+		If dr Is Nothing Then Return ("EStG Teilwertverfahren")
 		' Appending "" turns a DBNull value into an empty string before conversion.
 		getAktVorlage = Norrerio5Kompatibel.RGVorlage2Show(dr.Item("Wert") & "")
 

@@ -103,10 +103,16 @@ Public Class DatenTests
         Assert.Contains("PersErg", Ui.Messages(2))
     End Sub
 
-    ''' <summary>Settings.getSysPar reads each inventory's Syspar values, and the default for a code it lacks.</summary>
+    ''' <summary>
+    ''' Settings.getSysPar reads each inventory's Syspar values, and the default for a code it lacks; the template under
+    ''' the default code RGVorlage; a change that the inventory refuses, and calculation bases it lacks, are reported.
+    ''' </summary>
     <Fact>
     Public Sub SysparLesen()
         Dim db As String() = Inventar.Bestaende()
+        Inventar.Sqlite(db(1), "INSERT INTO Syspar (Code, Wert) VALUES ('RGVorlage', 'BilMoG'); DROP TABLE Rechengrundlagen;" &
+                        "CREATE TRIGGER sperre BEFORE UPDATE ON Syspar BEGIN SELECT RAISE(ABORT, 'gesperrt'); END;")
+        Ui.ClearMessages()
         Ui.Run(Sub()
                    Assert.True(ZalmeTro.dbVergleich.openDB(db(0), db(1), True))
                    ZalmeTro.norrerio5Conn = ZalmeTro.dbVergleich.privConn1
@@ -115,8 +121,20 @@ Public Class DatenTests
                    Assert.Equal("nichts", ZalmeTro.Settings.getSysPar("gibtsNicht", "nichts"))
                    ZalmeTro.norrerio5Conn = ZalmeTro.dbVergleich.privConn2
                    Assert.Equal("31.12.2024", ZalmeTro.Settings.getSysPar("Stichtag"))
+                   Assert.Equal("HGB Anwartschaftsbarwertverfahren (PUC)", ZalmeTro.NORRERIO.getAktVorlage(ZalmeTro.norrerio5Conn))
+                   ZalmeTro.Settings.setSysPar("Stichtag", "31.12.2025")
+                   Dim namen As New Collection From {"Stichtag"}
+                   Dim werte As New Collection
+                   werte.Add("31.12.2025", "Stichtag")
+                   ZalmeTro.Settings.setSysPar(namen, werte)
+                   ZalmeTro.rechengrundlagen.rgInit()
                    Assert.True(ZalmeTro.norrerio5Conn.isClosed)
                End Sub)
+        Assert.Equal(3, Ui.Messages.Count)
+        Assert.Contains("Stichtag kann nicht gespeichert werden", Ui.Messages(0))
+        Assert.Contains("Systemparameter können nicht gespeichert werden", Ui.Messages(1))
+        Assert.Contains("Rechengrundlagen können nicht geladen werden", Ui.Messages(2))
+        Assert.Equal("31.12.2024", Inventar.Sqlite(db(1), "SELECT Wert FROM Syspar WHERE Code = 'Stichtag'"))
     End Sub
 
 End Class
