@@ -91,14 +91,16 @@ Module systemTabellenPRINOVIK
                         aBBG.Add(dr(region), region & dr("Jahr"))
                     End If
                 Next
+                If dt.Rows.Count = 0 Then MsgBox("Die System Datenbank ist nicht aktuell")
                 mds.deleteTable("Bemessungsgrenze")
             Catch ex As Exception
                 MsgBox("Die System Datenbank ist nicht aktuell")
-                ' When the query fails, 0 is returned and nothing is cached, so the next call
-                ' queries again.
+                ' When the query fails, or the year has no row, 0 is returned and nothing is
+                ' cached, so the next call queries again.
                 Return 0
             End Try
         End If
+        If Not aBBG.Contains(region & Jahr) Then Return 0
         Return aBBG(region & Jahr)
     End Function
 
@@ -140,6 +142,7 @@ Module systemTabellenPRINOVIK
 
             End Try
         End If
+        If Not AmtdRentenwert.Contains(region & Stichtag) Then Return 0
         Return AmtdRentenwert(region & Stichtag)
     End Function
 
@@ -170,6 +173,7 @@ Module systemTabellenPRINOVIK
                         aGD.Add(dr(region), region & dr("Jahr"))
                     End If
                 Next
+                If dt.Rows.Count = 0 Then MsgBox("Die System Datenbank ist nicht aktuell")
                 mds.deleteTable("Durchschnittsentgelt")
             Catch ex As Exception
                 MsgBox("Die System Datenbank ist nicht aktuell")
@@ -178,6 +182,7 @@ Module systemTabellenPRINOVIK
 
             End Try
         End If
+        If Not aGD.Contains(region & Jahr) Then Return 0
         Return aGD(region & Jahr)
     End Function
 
@@ -242,6 +247,7 @@ Module systemTabellenPRINOVIK
                 mds.deleteTable(tblName)
             End Try
         End If
+        If Not aAmtZu.Contains(laufBahn & Datum & Bundesland) Then Return 0
         Return aAmtZu(laufBahn & Datum & Bundesland)
 
     End Function
@@ -288,6 +294,7 @@ Module systemTabellenPRINOVIK
                 mds.deleteTable(tblName)
             End Try
         End If
+        If Not aFeuerWehrZulage.Contains("d" & Datum & Bundesland) Then Return 0
         Return aFeuerWehrZulage("d" & Datum & Bundesland)
     End Function
 
@@ -368,6 +375,7 @@ Module systemTabellenPRINOVIK
                 mds.deleteTable(tblName)
             End Try
         End If
+        If Not bsgC.Contains(besoldungsGruppe & Datum & Bundesland) Then Return 0
         Return bsgC(besoldungsGruppe & Datum & Bundesland)
 
     End Function
@@ -416,6 +424,7 @@ Module systemTabellenPRINOVIK
                 mds.deleteTable(tblName)
             End Try
         End If
+        If Not bsgAB.Contains(besoldungsGruppe & Datum & Bundesland) Then Return 0
         Return bsgAB(besoldungsGruppe & Datum & Bundesland)
     End Function
 
@@ -464,6 +473,7 @@ Module systemTabellenPRINOVIK
                 mds.deleteTable(tblName)
             End Try
         End If
+        If Not bsgB.Contains(besoldungsGruppe & Datum & Bundesland) Then Return 0
         Return bsgB(besoldungsGruppe & Datum & Bundesland)
     End Function
 
@@ -519,12 +529,13 @@ Module systemTabellenPRINOVIK
 
             Catch ex As Exception
                 MsgBox("Fehler in Zeile 198: " & ex.Message, MsgBoxStyle.Critical, header)
-                ' Unlike most lookups here, a failed query returns 0 instead of reading the cache.
+                ' A failed query returns 0 and caches nothing, as in the other lookups.
                 Return 0
             Finally
                 mds.deleteTable(tblName)
             End Try
         End If
+        If Not bsgA.Contains(besoldungsGruppe & laufBahn & Datum & Bundesland) Then Return 0
         Return bsgA(besoldungsGruppe & laufBahn & Datum & Bundesland)
     End Function
 
@@ -540,9 +551,9 @@ Module systemTabellenPRINOVIK
                 sql = "SELECT top 1 * FROM FamilienZuschlagCBundesland WHERE year(FamilienZuschlagCBundesland.Ab) & right('00' & month(FamilienZuschlagCBundesland.Ab), 2) & right('00' & day(FamilienZuschlagCBundesland.Ab), 2) <=" & Format(Datum, "yyyyMMdd") & "  and Bundesland='" & Replace(Bundesland, "'", "''") & "' order by Ab desc;"
                 tblName = "FamilienZuschlagCBundesland"
             Else
-                ' The federal query filters on Bekannt only, while the state query filters on Ab;
-                ' both take the row with the latest Ab.
-                sql = "SELECT top 1 * FROM FamilienZuschlagC WHERE year(FamilienZuschlagC.Bekannt) & right('00' & month(FamilienZuschlagC.Bekannt), 2) & right('00' & day(FamilienZuschlagC.Bekannt), 2) <=" & Format(Datum, "yyyyMMdd") & " order by ab desc;"
+                ' The federal query needs both Bekannt and Ab on or before the date, as getBsgC
+                ' does, while the state query filters on Ab; both take the row with the latest Ab.
+                sql = "SELECT top 1 * FROM FamilienZuschlagC WHERE year(FamilienZuschlagC.Bekannt) & right('00' & month(FamilienZuschlagC.Bekannt), 2) & right('00' & day(FamilienZuschlagC.Bekannt), 2) <=" & Format(Datum, "yyyyMMdd") & " AND year(FamilienZuschlagC.Ab) & right('00' & month(FamilienZuschlagC.Ab), 2) & right('00' & day(FamilienZuschlagC.Ab), 2) <=" & Format(Datum, "yyyyMMdd") & " order by ab desc;"
 
             End If
 
@@ -563,6 +574,7 @@ Module systemTabellenPRINOVIK
             End Try
         End If
 
+        If Not FamilienZuschlagC.Contains(besoldungsGruppe & Datum & Bundesland) Then Return 0
         Return FamilienZuschlagC(besoldungsGruppe & Datum & Bundesland)
     End Function
 
@@ -606,6 +618,7 @@ Module systemTabellenPRINOVIK
                 mds.deleteTable(tblName)
             End Try
         End If
+        If Not FamilienZuschlagA.Contains(besoldungsGruppe & Datum & Bundesland) Then Return 0
         Return FamilienZuschlagA(besoldungsGruppe & Datum & Bundesland)
     End Function
 
@@ -651,6 +664,7 @@ Module systemTabellenPRINOVIK
                 mds.deleteTable(tblName)
             End Try
         End If
+        If Not CFamilienZuschlagB.Contains(besoldungsGruppe & Datum & Bundesland) Then Return 0
         Return CFamilienZuschlagB(besoldungsGruppe & Datum & Bundesland)
     End Function
 
@@ -695,6 +709,7 @@ Module systemTabellenPRINOVIK
                 mds.deleteTable(tblName)
             End Try
         End If
+        If Not CTechnikerZuschlag.Contains(besoldungsGruppe & Datum & Bundesland) Then Return 0
         Return CTechnikerZuschlag(besoldungsGruppe & Datum & Bundesland)
     End Function
 
@@ -729,6 +744,7 @@ Module systemTabellenPRINOVIK
                 mds.deleteTable(tblName)
             End Try
         End If
+        If Not SVBMG.Contains("d" & Datum & Bundesland) Then Return 0
         Return SVBMG("d" & Datum & Bundesland)
 
     End Function
@@ -750,9 +766,9 @@ Module systemTabellenPRINOVIK
                     MsgBox("Fehler")
                 Else
                     If dt.Rows(0)("Waehrung").ToString.ToUpper = "DM" Then
-                        ' Kuerzungsfaktor goes through the same DM conversion and rounding as the
-                        ' amounts when the row is marked DM.
-                        SVKurz.Add(runden(dt.Rows(0)("Kuerzungsfaktor") / 1.95583, 2), "d" & Datum & Bundesland)
+                        ' Kuerzungsfaktor is a factor, not an amount, so a row marked DM keeps it
+                        ' as stored.
+                        SVKurz.Add(dt.Rows(0)("Kuerzungsfaktor"), "d" & Datum & Bundesland)
                     Else
                         SVKurz.Add(dt.Rows(0)("Kuerzungsfaktor"), "d" & Datum & Bundesland)
                     End If
@@ -765,6 +781,7 @@ Module systemTabellenPRINOVIK
                 mds.deleteTable(tblName)
             End Try
         End If
+        If Not SVKurz.Contains("d" & Datum & Bundesland) Then Return 0
         Return SVKurz("d" & Datum & Bundesland)
 
 

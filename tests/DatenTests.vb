@@ -137,4 +137,35 @@ Public Class DatenTests
         Assert.Equal("31.12.2024", Inventar.Sqlite(db(1), "SELECT Wert FROM Syspar WHERE Code = 'Stichtag'"))
     End Sub
 
+    ''' <summary>
+    ''' The system tables (norrerio5System.mdb in the data folder): a year without a row, and tables the database lacks,
+    ''' give 0 after a message each.
+    ''' </summary>
+    <Fact>
+    Public Sub SystemtabellenOhneWert()
+        Dim ordner As String = Directory.CreateDirectory(Path.Combine(Inventar.Ordner, "system", "Daten")).Parent.FullName
+        Inventar.Erzeuge(Path.Combine("system", "Daten", "norrerio5System.mdb"),
+                         "CREATE TABLE Properties (Release TEXT); INSERT INTO Properties VALUES ('6.0'); CREATE TABLE Bemessungsgrenze (Jahr INT, West REAL, Ost REAL);")
+        Dim vorher As String = Environment.CurrentDirectory
+        Ui.ClearMessages()
+        Try
+            Ui.Run(Sub()
+                       ZalmeTro.isEntwUmgebung = True
+                       Environment.CurrentDirectory = ordner
+                       Assert.True(ZalmeTro.systemTabellenPRINOVIK.openConn(New Label))
+                       Dim tag As Date = #12/31/2023#
+                       Assert.Equal(New Single() {0, 0, 0, 0, 0}, {ZalmeTro.systemTabellenPRINOVIK.getBBG(2023, "Bund"),
+                                    ZalmeTro.systemTabellenPRINOVIK.getAmtZu(tag, ZalmeTro.PrConst.Tab_LBS(5), "Bund"),
+                                    ZalmeTro.systemTabellenPRINOVIK.getFeuerWehrZulage(tag, "Bund"),
+                                    ZalmeTro.systemTabellenPRINOVIK.getBsgC(tag, "A13", "Bund"),
+                                    ZalmeTro.systemTabellenPRINOVIK.getFamilienZuschlagC(tag, "A13", "Bund")})
+                       ZalmeTro.systemTabellenPRINOVIK.closeConn()
+                   End Sub)
+        Finally
+            ZalmeTro.isEntwUmgebung = False
+            Environment.CurrentDirectory = vorher
+        End Try
+        Assert.Equal(5, Ui.Messages.Count)
+    End Sub
+
 End Class
