@@ -261,16 +261,13 @@ Module rechengrundlagen
     ''' Nicht belgte Rechengrundlage wird mit defaultwert geliefert.
     ''' </summary>
     Friend Function getSettetRG(name As String, defaultWert As String) As String
-        ' Unlike getRG, this lets the method row win when a name is in both tables, even if that
-        ' value is empty, in which case the default is returned.
+        ' As in getRG and setSettedRG, the general row wins when a name is in both tables.
         Dim wert As String = ""
         Try
 
             If dtRGa.Columns.Contains(name) Then
                 wert = drRGa(name) & ""
-            End If
-
-            If dtRG.Columns.Contains(name) Then
+            ElseIf dtRG.Columns.Contains(name) Then
                 ' A stop here means no valuation method has been set, so drRG may belong to
                 ' another method or be Nothing.
                 If isEntwUmgebung AndAlso privbewertungsverfahren = "" Then
@@ -395,7 +392,7 @@ Module rechengrundlagen
                         Try
                             mds.Update("RechengrundlagenAllgemein")
                         Catch exBestand As Exception
-                            MsgBox("Fehler in Zeile 427: " & ex.Message, MsgBoxStyle.Exclamation, header)
+                            MsgBox("Fehler in Zeile 427: " & exBestand.Message, MsgBoxStyle.Exclamation, header)
                         End Try
                 End Select
             Next
