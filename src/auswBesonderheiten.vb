@@ -125,9 +125,9 @@ Module auswBesonderheiten
             Dim valAkt As Single
             Dim valVJ As Single
 
-            ' The current value comes from the first PersNr match, which need not be the row that
-            ' matched on Mitglied.
-            valAkt = getVal(mdsAkt, dvpAkt(0).Row("id"))
+            ' The current value comes from the row that matched on Mitglied, or from the first
+            ' PersNr match when none did.
+            valAkt = getVal(mdsAkt, If(drpdAkt, dvpAkt(0).Row).Item("id"))
             valVJ = getVal(mdsVJ, drpVJ("id"))
 
             'Früh-Rentnerin / Früh-Rentner (eher Prüfung auf Stimmigkeit)
@@ -140,7 +140,7 @@ Module auswBesonderheiten
             ds = aussergewoehnlicheVeraenderung(drpdAkt, drpVJ, valAkt, valVJ, ds)
 
             'PersDyn herausfinden
-            dvpdAkt.RowFilter = "PersId=" & dvpAkt(0).Row("id")
+            dvpdAkt.RowFilter = "PersId=" & If(drpdAkt, dvpAkt(0).Row).Item("id")
             dvpdVJ.RowFilter = "PersId=" & drpVJ("id")
 
             ' The component comparison needs a PersDyn row in both years. Without one, the person
@@ -350,8 +350,8 @@ Module auswBesonderheiten
     End Function
 
     ''' <summary>
-    ''' Compares the individual PersDyn components. The prepared row is added only inside
-    ''' isBesonders, and only when a component passes the threshold.
+    ''' Compares the individual PersDyn components. The prepared row is a template: isBesonders
+    ''' adds a copy of it for each component that passes the threshold.
     ''' </summary>
     Private Function aussergewoehnlicheAnwartschaft(ByVal persRowAkt As DataRow, ByVal persDynRowAkt As DataRow, ByVal persDynRowVJ As DataRow, ByVal valAkt As Single, ByVal valVJ As Single, ds As ds) As ds
 
@@ -367,7 +367,7 @@ Module auswBesonderheiten
             myRow.BWTWLJ = CType(valAkt, Decimal)
             myRow.BWTWVJ = CType(valVJ, Decimal)
 
-            ' If the totals are equal, the detached row is discarded and nothing is recorded.
+            ' If the totals are equal, the detached template is discarded and nothing is recorded.
             If valAkt = valVJ Then Return ds
 
             'Arbeitnehmeranteil (Aktiv)
@@ -516,7 +516,7 @@ Module auswBesonderheiten
             'Meldung formatieren
             besRow.Besonderheit = column & " um " & CStr(General.runden(prozAenderung, 2)) & "% " & ueberschrift
             besRow.Typ = "Anwartschaft um mehr als " + CStr(schwelle) + "% gestiegen/gesunken"
-            ds.Besonderheiten.Rows.Add(besRow)
+            ds.Besonderheiten.Rows.Add(besRow.ItemArray)
 
         Catch ex As Exception
 

@@ -227,7 +227,9 @@ Module auswPersonenbewegung
                             End If
                             getATZOrJub(drPerson, drPersonVj, True, useBWVJ)
                         End If
-                        drPersonLst = dtPersonErgAkt.Select("persid=" & drPersonVj("id"))
+                        ' drPersonVj now points at a result row, so the person id is read from the
+                        ' person row itself, here and for the total below.
+                        drPersonLst = dtPersonErgAkt.Select("persid=" & dtPersonVJ.Rows(vj)("id"))
                         If drPersonLst.Length > 0 Then
                             drPersonVj = drPersonLst(0)
                             If useBWVJ Then
@@ -263,7 +265,7 @@ Module auswPersonenbewegung
                 ' This runs outside the inner Try. Duplicate rows therefore also add their
                 ' provision to tbBwVJ, and an error here ends the whole group through the outer
                 ' handler.
-                drPersonLst = dtPersonErgVJ.Select("persid=" & drPersonVj("id"))
+                drPersonLst = dtPersonErgVJ.Select("persid=" & dtPersonVJ.Rows(vj)("id"))
                 If drPersonLst.Length > 0 Then
                     drPersonVj = drPersonLst(0)
                     If useBWVJ Then
@@ -329,7 +331,8 @@ Module auswPersonenbewegung
                             End If
                             getATZOrJub(drPerson, drPersonAkt, True, useBWVJ)
                         End If
-                        drPersonLst = dtPersonErgAkt.Select("persid=" & drPersonAkt("id"))
+                        ' As in the prior-year pass, the person id comes from the person row itself.
+                        drPersonLst = dtPersonErgAkt.Select("persid=" & dtPersonenAkt.Rows(ak)("id"))
                         If drPersonLst.Length > 0 Then
                             drPersonAkt = drPersonLst(0)
                             If useBWVJ Then
@@ -374,7 +377,7 @@ Module auswPersonenbewegung
                 Catch ex As Exception
                 End Try
 
-                drPersonLst = dtPersonErgAkt.Select("persid=" & drPersonAkt("id"))
+                drPersonLst = dtPersonErgAkt.Select("persid=" & dtPersonenAkt.Rows(ak)("id"))
                 If drPersonLst.Length > 0 Then
                     drPersonAkt = drPersonLst(0)
                     ' drErg is only filled for the first occurrence of a key.
@@ -407,7 +410,7 @@ Module auswPersonenbewegung
                     ' Splits the interest out of the current value using the rate. Example: value
                     ' 10,600 at 6 gives 10,600 − 10,600 / 1.06 = 600.
                     zinsAk = zinsAk - zinsAk / (1 + zinsVj)
-                    dvRfOChart.RowFilter = "persid=" & drPersonAkt("id")
+                    dvRfOChart.RowFilter = "persid=" & drPersonAkt("persid")
                     Dim drRfO As DataRow
                     Dim bwRfO As Single
                     If dvRfOChart.Count > 0 Then
@@ -595,7 +598,7 @@ Module auswPersonenbewegung
             Case Else
                 colPersonCaptionAkt = colRenHblCaption
         End Select
-        If drPersonAkt("versorgungsart") = "Beamtenversorgung" Then
+        If versArt = "Beamtenversorgung" Then
             beamtenversorgung = True
         Else
             beamtenversorgung = False
@@ -617,13 +620,17 @@ Module auswPersonenbewegung
                         dtPersonendaten.Rows.Add(drPersonDatenNew)
                         If Not aenderung Then
                             aenderung = True
-                            If useBWVJ Then
+                            If drPersonErgVj Is Nothing Then
+                                drPersonDatenNew("RkstVJ") = "0"
+                            ElseIf useBWVJ Then
                                 drPersonDatenNew("RkstVJ") = "0" & CLng("0" & drPersonErgVj("ErgBarwertVorsorge"))
                             Else
                                 drPersonDatenNew("RkstVJ") = "0" & CLng("0" & drPersonErgVj("ErgTeilwertVorsorge"))
                             End If
 
-                            If useBWVJ Then
+                            If drPersonErgAkt Is Nothing Then
+                                drPersonDatenNew("RkstAkt") = "0"
+                            ElseIf useBWVJ Then
                                 drPersonDatenNew("RkstAkt") = "0" & CLng("0" & drPersonErgAkt("ErgBarwertVorsorge"))
                             Else
                                 drPersonDatenNew("RkstAkt") = "0" & CLng("0" & drPersonErgAkt("ErgTeilwertVorsorge"))
@@ -679,8 +686,9 @@ Module auswPersonenbewegung
                 End Select
 
                 ' Only columns that have a caption and also exist in the current-year table are
-                ' compared.
-                If colErgAkt.Contains(c.Caption) AndAlso drPersonAkt.Table.Columns.Contains(c.Caption) Then
+                ' compared; without a current-year result row each of them is listed with its
+                ' prior-year value.
+                If colErgAkt.Contains(c.Caption) AndAlso (drPersonAkt Is Nothing OrElse drPersonAkt.Table.Columns.Contains(c.Caption)) Then
                     setDefault(drPersonVj, drPersonAkt, c)
                     If Not drPersonVj Is Nothing Then
                         If Not drPersonAkt Is Nothing Then
@@ -745,7 +753,7 @@ Module auswPersonenbewegung
         drPersonAkt = personAkt.drPerson
         If drPersonVj("personengruppe") <> "Aktive(r)" Then Return ds
         If drPersonAkt("personengruppe") <> "Aktive(r)" Then Return ds
-        If drPersonVj("versorgungsart") <> "Beamtenversorgung" Then Return ds
+        If drPersonVj("versorgungsart") & "" <> "Beamtenversorgung" Then Return ds
         If drPersonVj("Kuerzfaktor") Is DBNull.Value Then drPersonVj("Kuerzfaktor") = 1
         If drPersonAkt("Kuerzfaktor") Is DBNull.Value Then drPersonAkt("Kuerzfaktor") = 1
 
