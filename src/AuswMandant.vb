@@ -288,8 +288,7 @@ Module auswMandant
 
     ''' <summary>
     ''' Used only when the sum already in col is 0. In that case ErgBarwertATZ (bw) or
-    ''' ErgTeilwertJub is stored instead. col must already hold a number, because DBNull fails the
-    ''' Long conversion outside the Try.
+    ''' ErgTeilwertJub is stored instead. A null sum (no person with a main value) counts as 0.
     ''' </summary>
     Private Sub getATZOrJub(ByRef drBewegung As DataRow, ByVal drErg As DataRow, ByVal vj As Boolean, ByVal bw As Boolean)
 
@@ -305,6 +304,7 @@ Module auswMandant
 
         End If
 
+        If IsDBNull(drBewegung.Item(col)) Then drBewegung.Item(col) = 0
         Dim lvert As Long = drBewegung.Item(col)
         If lvert = 0 Then
 
@@ -457,8 +457,8 @@ Module auswMandant
             drDS = dtDS.NewRow
             dtDS.Rows.Add(drDS)
             drDS.Item("Mandantname") = drAkt.Item("MandantName")
-            drDS.Item("Akt") = drAkt.Item(param)
-            drDS.Item("Vj") = drVj.Item(param)
+            drDS.Item("Akt") = paramAkt
+            drDS.Item("Vj") = paramVJ
             drDS.Item("parameter") = paramText
         End If
 

@@ -84,8 +84,9 @@ Module auswPrognose
                 ' A null date cannot convert to String and throws, which ends the comparison
                 ' through the Catch.
                 stichtag = drVJ(feldName)
-                ' The date is also the key. A date that occurs twice in the previous year throws
-                ' on Add, and the second loop uses these keys to skip dates already handled.
+                ' The date is also the key; the second loop uses these keys to skip dates already
+                ' handled. As in the current year, only the first row of a date is compared.
+                If colStichtage.Contains(stichtag) Then Continue For
                 colStichtage.Add(stichtag, stichtag)
                 Baustein.frmMain.lblnfo.Text = "Prüfe Prognose zum " & stichtag
                 Application.DoEvents()
@@ -181,12 +182,10 @@ Module auswPrognose
     Friend Function doVGLPrognose(ByVal ds As ds, ByVal midVj As Long, ByVal midAkt As Long,
                                   ByVal connVj As clsConn, ByVal connAkt As clsConn,
                                   ByVal feldVj As String) As ds
-        ' Values are compared as Single: 12345678.4 and 12345678.0 both become 12345678 and count
-        ' as equal.
-        Dim wertVj As Single
-        Dim wertAkt As Single
-        Dim wertVjLa As Single
-        Dim wertAktLa As Single
+        Dim wertVj As Double
+        Dim wertAkt As Double
+        Dim wertVjLa As Double
+        Dim wertAktLa As Double
 
 
         Try

@@ -70,7 +70,8 @@ Module auswRGAllgemein
             ds = vergleiche(ds, "DomiAnr", "Dominanz Anrechnung")
             ds = vergleiche(ds, "DomiZus", "Dominanz Zusage")
             ds = vergleiche(ds, "FBegGrundlage", "Finanzierung Grundlage")
-            If colSysParVJ.Item("FBegGrundlage") = "individuell" Or colsSysParAkt.Item("FBegGrundlage") = "individuell" Then
+            ' Either year may lack the financing basis, as it may lack fluctuation below.
+            If (colSysParVJ.Contains("FBegGrundlage") AndAlso colSysParVJ.Item("FBegGrundlage") = "individuell") Or (colsSysParAkt.Contains("FBegGrundlage") AndAlso colsSysParAkt.Item("FBegGrundlage") = "individuell") Then
 
                 ds = vergleiche(ds, "FBeginn", "Finanzierungsbeginn")
             End If
@@ -101,8 +102,9 @@ Module auswRGAllgemein
             ds = vergleiche(ds, "RTmodyx", "Faktor yx", "0")
             ds = vergleiche(ds, "RTmodqxi", "Faktor qxi", "1")
             ds = vergleiche(ds, "RTmodTrendJahre", "Anz. Jahre kurzfr. Trend ", "10")
-            If colSysParVJ.Contains("flukPension") And colsSysParAkt.Contains("flukPension") Then
-                If colSysParVJ.Item("flukPension") = "True" Or colsSysParAkt.Item("flukPension") = "True" Then
+            ' Fluctuation missing in one year counts as off there.
+            If colSysParVJ.Contains("flukPension") Or colsSysParAkt.Contains("flukPension") Then
+                If (colSysParVJ.Contains("flukPension") AndAlso colSysParVJ.Item("flukPension") = "True") Or (colsSysParAkt.Contains("flukPension") AndAlso colsSysParAkt.Item("flukPension") = "True") Then
                     ds = vergleiche(ds, "flEndAlter", "Fluktuation bis")
                     ds = vergleiche(ds, "flWert", "Fluktuation Wert%")
                     ds = vergleiche(ds, "FluktuationVariante", "Fluktuation Variante")

@@ -1,15 +1,20 @@
 Module auswSyspar
 
     ''' <summary>
-    ''' Always appends a new row and never updates one, so a repeated code leaves duplicates;
-    ''' getSysparDS returns the first.
+    ''' Appends a row for a new code; a code that already has a row gets the new value there,
+    ''' which getSysparDS then returns.
     ''' </summary>
     Friend Function setSysparDS(ByVal ds As ds, ByVal code As String, ByVal wert As String) As ds
         Dim dr As DataRow
         Dim dt As DataTable = ds.Tables("syspar")
 
-        dr = dt.NewRow
-        dt.Rows.Add(dr)
+        Dim vorhanden() As DataRow = dt.Select("code='" & code & "'")
+        If vorhanden.Length > 0 Then
+            dr = vorhanden(0)
+        Else
+            dr = dt.NewRow
+            dt.Rows.Add(dr)
+        End If
 
         dr("code") = code
         dr("wert") = wert

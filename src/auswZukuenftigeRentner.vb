@@ -224,7 +224,7 @@ exitloopAkt2:
             If drPerson("GebDat") Is DBNull.Value Then Continue For
             gebDat = drPerson("gebdat")
             zulage = "" & drPerson.Item("zulage")
-            sd_dv = drPerson.Item("versorgungsart")
+            sd_dv = "" & drPerson.Item("versorgungsart")
 
             personengruppe = drPerson.Item("personengruppe")
             isBeamter = sd_dv.Trim.ToLower.StartsWith("beamt")
@@ -350,7 +350,9 @@ exitloopAkt2:
         ' persons can get the earlier age.
         If (buf_sd_dv <> GRUPPE_AKTIVE) And (buf_sd_dv <> GRUPPE_EHEM_AKTIVE) Then Return ret
 
-        If isBeamtenVersorgung And rente45DJ Then
+        ' Without a state object (the blank entry) there are no minimum service years or ages,
+        ' so the regular age stands.
+        If isBeamtenVersorgung And rente45DJ AndAlso Not bundesland Is Nothing Then
             If IsDate(eintrittDat) And IsDate(gebDat) Then
 
                 Dim rentenEintr As Single

@@ -497,9 +497,12 @@ Module dbVergleich
                 End If
 
                 ' The SQLBestand id is looked up only when exactly six parts are given, that is,
-                ' when a stock name and its reference-date text follow the user.
+                ' when a stock name and its reference-date text follow the user. Otherwise -1
+                ' turns the SQLBestand filter off.
                 If db1.Split(":").Length = 6 Then
                     sqlBestand1 = sucheSQLBestand(privConn1, db1.Split(":")(4).Trim(), db1.Split(":")(5).Trim)
+                Else
+                    sqlBestand1 = -1
                 End If
 
             Else
@@ -524,6 +527,8 @@ Module dbVergleich
 
                 If db2.Split(":").Length = 6 Then
                     sqlBestand2 = sucheSQLBestand(privConn2, db2.Split(":")(4).Trim(), db2.Split(":")(5).Trim)
+                Else
+                    sqlBestand2 = -1
                 End If
 
             Else
