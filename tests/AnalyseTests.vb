@@ -119,6 +119,9 @@ Public Class AnalyseTests
         ' Claus, Carla retires in 2025 and is a pensioner in the later inventory already; Bauer, Bernd from 2027 in both.
         Assert.Equal("A3|" & #12/31/2025#.ToString & "|" & Date.MinValue.ToString, Zeilen(ds, "TechnRentner", "PersNr", "StichtagVJ", "StichtagAkt").First)
         Assert.Contains("A2|" & #12/31/2027#.ToString & "|" & #12/31/2027#.ToString, Zeilen(ds, "TechnRentner", "PersNr", "StichtagVJ", "StichtagAkt"))
+        ' A code set again keeps one row, with the new value.
+        ZalmeTro.auswSyspar.setSysparDS(ds, "Akt", "neu")
+        Assert.Equal({"Akt|neu"}, Zeilen(ds, "syspar", "code", "wert").Where(Function(z) z.StartsWith("Akt|")))
     End Sub
 
     <Fact>
@@ -154,11 +157,37 @@ Public Class AnalyseTests
         Assert.Contains("Zugang|A4", Zeilen(ds, "BestandsBewegung", "bewegung", "persNr"))
         Assert.Contains("Abgang|C1", Zeilen(ds, "BestandsBewegung", "bewegung", "persNr"))
 
-        ' A person twice in one inventory (same birth date, number and group) is reported as Doppelt.
-        Dim doppelt As String = Inventar.Erzeuge("doppelt2024.accdb", "bestand2024.sql",
-            "INSERT INTO Person (id, mid, Mitglied, PersNr, Name, GebDat, Personengruppe, Versorgungsart, Status) VALUES (13, 4, '400', 'A4', 'Ising, Ida', '1990-04-04', 'Aktive(r)', 'Beamtenversorgung', 'OK');")
-        ds = Auswerten(db(0), doppelt, {4})
-        Assert.Contains("Doppelt|A4", Zeilen(ds, "BestandsBewegung", "bewegung", "persNr"))
+        ' A person twice in one inventory (same birth date, number and group) is reported as Doppelt: Ising, Ida in 2024
+        ' and Fink, Frank in both years, with his values. Result rows have ids of their own; Ernst, Eva shares her
+        ' number with a new person of another client; Bauer, Bernd has no pension type; Graf, Gerd no 2024 result;
+        ' Stadt Dedorf no main value; one client parameter, a prognosis date and fluctuation are missing in 2023.
+        Const Fink As String = "INSERT INTO Person (id, mid, Mitglied, PersNr, Name, GebDat, Personengruppe, Versorgungsart, Status) VALUES (14, 2, '200', 'B2', 'Fink, Frank (2)', '1948-02-29', 'Witwe(r)', 'Beamtenversorgung', 'OK'); " &
+            "UPDATE PersErg SET id = id + {0}; INSERT INTO PersErg (persid, ErgTeilwertVorsorge) VALUES (14, {1}); UPDATE Person SET Versorgungsart = NULL WHERE id = 2;"
+        Dim vorjahr As String = Inventar.Erzeuge("doppelt2023.mdb", "bestand2023.sql", String.Format(Fink, 100, 120000) &
+            " ALTER TABLE Mandant DROP COLUMN bewertungsverfahren; UPDATE Rechengrundlagen SET FBegGrundlage = NULL, flukPension = NULL; INSERT INTO Prognose (gueltig, aktive, la, wert, abStichtag) VALUES ('2023-12-31', 0, 1, 2.5, 1);")
+        Dim doppelt As String = Inventar.Erzeuge("doppelt2024.accdb", "bestand2024.sql", String.Format(Fink, 200, 115000) &
+            " INSERT INTO Person (id, mid, Mitglied, PersNr, Name, GebDat, Personengruppe, Versorgungsart, Status, KuerzErrechnen) VALUES (13, 4, '400', 'A4', 'Ising, Ida', '1990-04-04', 'Aktive(r)', 'Beamtenversorgung', 'OK', 0), " &
+            "(15, 1, '100', 'B1', 'Berg, Bea', '1988-08-08', 'Aktive(r)', 'Beamtenversorgung', 'OK', 0); INSERT INTO PersErg (persid, ErgTeilwertVorsorge) VALUES (15, 999000); " &
+            "DELETE FROM PersErg WHERE persid = 7; UPDATE PersErg SET ErgTeilwertVorsorge = NULL WHERE persid = 10; UPDATE Mandant SET bewertungsverfahren = 'BilMoG' WHERE id = 2; " &
+            "INSERT INTO PersDyn (persid, ArWert, HrWert) VALUES (6, 0, 1000), (15, 5000, 0); UPDATE PersDyn SET IrWert = 1000 WHERE persid = 1; " &
+            "UPDATE Rechengrundlagen SET FBegGrundlage = 'individuell', FBeginn = '01.01.2000', flukPension = 1, flWert = 2.5;")
+        ds = Auswerten(vorjahr, doppelt, alle)
+        Assert.Equal(1, Ui.Messages.Count)
+        Dim bewegung As String() = Zeilen(ds, "BestandsBewegung", "bewegung", "persNr", "RkstVJ", "RkstAkt")
+        Assert.Contains("Doppelt|A4||", bewegung)
+        Assert.Equal({"Doppelt|B2|120000|115000", "Doppelt|B2|120000|115000"}, bewegung.Where(Function(z) z.StartsWith("Doppelt|B2")))
+        Assert.Contains("Witwe(r)|2|2|240000|230000|2268", Zeilen(ds, "Person", "personengruppe", "anzVJ", "anzAkt", "RkStVJ", "RkStAkt", "zinsAnteil"))
+        Assert.Contains("B3|Anzahl Zahlungen p.a.|12|", Zeilen(ds, "Personendaten", "persnr", "parameter", "vj", "akt"))
+        Assert.Contains("Gemeinde Bedorf|Bewertungsverfahren||BilMoG", Zeilen(ds, "Mandant", "Mandantname", "parameter", "Vj", "Akt"))
+        Assert.Contains("400 Stadt Dedorf|0|300", Zeilen(ds, "mandantBW", "mandantname", "vj", "akt"))
+        Assert.Equal(5, ds.Tables("prognose").Rows.Count)
+        Dim rg As String() = Zeilen(ds, "Rechengrundlagen", "parameter", "vj", "akt")
+        Assert.Contains("Finanzierungsbeginn||01.01.2000", rg)
+        Assert.Contains("Fluktuation||Ja", rg)
+        ' Albers, Anna: two components beyond the threshold; Ernst, Eva compared with her own 2024 values.
+        Dim besonders As String() = Zeilen(ds, "Besonderheiten", "persnr", "Besonderheit")
+        Assert.Equal({"A1|ArWert um 10% gestiegen", "A1|IrWert um 25% gestiegen"}, besonders.Where(Function(z) z.StartsWith("A1|") AndAlso z.Contains("Wert um")))
+        Assert.Equal({"B1|Teilwert um 15% gestiegen"}, besonders.Where(Function(z) z.StartsWith("B1|")))
     End Sub
 
     <Fact>

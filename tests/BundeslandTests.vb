@@ -42,6 +42,14 @@ Public Class BundeslandTests
                 Assert.Equal(If(land = "Sachsen-Anhalt", 2028, If(land = "Berlin", 2027, 2029)), erwartet.Year)
                 Assert.Equal(1, Ui.Messages.Count)
             Next
+            ' The blank entry (no rule set) with the rule of 45 service years on: the fixed age by birth year, 67 for her.
+            For Each d As String In db
+                Inventar.Sqlite(d, "UPDATE RechengrundlagenAllgemein SET BundesLand = ' ', rente45DJ = 1;")
+            Next
+            Ui.ClearMessages()
+            Ui.Click("cmdAuswerten")
+            Assert.Equal(#12/31/2029#, Ui.Eval(Function() frm.globDS.Tables("TechnRentner").Select("PersNr = 'A1'").First()("StichtagVJ")))
+            Assert.Equal(1, Ui.Messages.Count)
         Finally
             Ui.Run(Sub() ZalmeTro.My.Settings.chkZukuenftigeRentner = frage)
         End Try

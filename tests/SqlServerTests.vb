@@ -116,6 +116,15 @@ Public Class SqlServerTests
         Assert.Equal(bestand & "Abschluss 2024:31.12.2024", Ui.Eval(Function() Ui.Find(frm, "txtDB2").Text))
         Assert.Single(Ui.Messages)
         Assert.StartsWith("Die Datenbank 'Fehlt' auf dem SQL Server '" & server & "' kann nicht geöffnet werden", Ui.Messages(0))
+
+        ' A database holding one inventory, named without inventory and date: all its clients count.
+        Inventar.Erzeuge(Path.Combine("sqlserver", "Einzeln.mdf"), "bestand2024.sql")
+        Ui.Run(Sub()
+                   Ui.Find(frm, "txtDB2").Text = "SQL Server: W:" & server & ":Einzeln"
+                   Ui.Raise(Ui.Find(frm, "txtDB2"), "OnValidating", New CancelEventArgs)
+               End Sub)
+        Assert.Equal({"Gemeinde Bedorf", "Stadt Adorf", "Stadt Dedorf"}, Mandanten(frm, "cmbMandant2"))
+        Assert.Equal({"Stadt Adorf 1.9", "Gemeinde Bedorf 1.9", "Amt Cedorf entfallen", "400 Stadt Dedorf hinzugekommen"}, Vergleiche(frm))
     End Sub
 
 End Class
