@@ -653,20 +653,20 @@ Friend Class frmBestand
 
         ' SQLSERVER
         Dim server As String
-        Dim user As String
-        Dim pass As String
+        Dim datenbank As String
+        Dim anmeldung As String
         Try
             If Me.txtDB1.Text.ToUpper.StartsWith("SQL SERVER") Then
                 ' The text has the form built in cmdSQLServer1_Click, "SQL Server:
                 ' W:source:db:name:date", split on colons. Index 1 is W or S, 2 the source and 3
-                ' the database. They go to getSQLConn as server, user and pass in that order.
-                ' Example: "SQL Server: S:srv:inv:..." gives server "srv", user "inv" and pass
+                ' the database. They go to getSQLConn as server, datenbank and anmeldung in that order.
+                ' Example: "SQL Server: S:srv:inv:..." gives server "srv", datenbank "inv" and anmeldung
                 ' "S". Any error, such as fewer than four parts, is swallowed and privConn1 keeps
                 ' its previous value.
                 server = Me.txtDB1.Text.Split(":")(2).Trim
-                user = Me.txtDB1.Text.Split(":")(3).Trim
-                pass = Me.txtDB1.Text.Split(":")(1).Trim.ToUpper
-                dbVergleich.privConn1 = sqlServer.getSQLConn(server, user, pass, "")
+                datenbank = Me.txtDB1.Text.Split(":")(3).Trim
+                anmeldung = Me.txtDB1.Text.Split(":")(1).Trim.ToUpper
+                dbVergleich.privConn1 = sqlServer.getSQLConn(server, datenbank, anmeldung, "")
             End If
         Catch ex As Exception
 
@@ -680,15 +680,15 @@ Friend Class frmBestand
     Private Sub txtDB2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtDB2.Validating
         ' SQLSERVER
         Dim server As String
-        Dim user As String
-        Dim pass As String
+        Dim datenbank As String
+        Dim anmeldung As String
         Try
             If Me.txtDB2.Text.ToUpper.StartsWith("SQL SERVER") Then
                 ' Same layout as in txtDB1_Validating, for the second inventory and privConn2.
                 server = Me.txtDB2.Text.Split(":")(2).Trim
-                user = Me.txtDB2.Text.Split(":")(3).Trim
-                pass = Me.txtDB2.Text.Split(":")(1).Trim.ToUpper
-                dbVergleich.privConn2 = sqlServer.getSQLConn(server, user, pass, "")
+                datenbank = Me.txtDB2.Text.Split(":")(3).Trim
+                anmeldung = Me.txtDB2.Text.Split(":")(1).Trim.ToUpper
+                dbVergleich.privConn2 = sqlServer.getSQLConn(server, datenbank, anmeldung, "")
             End If
         Catch ex As Exception
 
