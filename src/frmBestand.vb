@@ -990,30 +990,30 @@ Friend Class frmBestand
     ''' "SQL SERVER" entries are accepted without any check. Files count only with the extension
     ''' .mdb or .accdb, in any case, and only when they exist. isNORRERIO6ValidDB then decides.
     ''' </summary>
-    Private Function isHPRDB(ByVal dropFileName As String) As Boolean
+    Private Function isHPRDB(ByVal fileName As String) As Boolean
         Try
-            If dropFileName.ToUpper.StartsWith("SQL SERVER") Then
+            If fileName.ToUpper.StartsWith("SQL SERVER") Then
                 Return True
             End If
 
-            Dim fileExtension As String = System.IO.Path.GetExtension(dropFileName)
+            Dim fileExtension As String = System.IO.Path.GetExtension(fileName)
             fileExtension = fileExtension.ToLower
             If fileExtension = ".mdb" OrElse
                fileExtension = ".accdb" Then
 
-                If File.Exists(dropFileName) Then
-                    Dim retVal As Collection = isNORRERIO6ValidDB(dropFileName)
+                If File.Exists(fileName) Then
+                    Dim retVal As Collection = isNORRERIO6ValidDB(fileName)
                     ' A ret value other than 1 or 2 also counts as valid. "message" carries the
                     ' reason for code 2.
                     Select Case CShort(retVal.Item("ret"))
                         Case 0 ' Alles OK
                         Case 1 ' NORRERIO Version 4 Datenbank
-                            MsgBox("Die Datei '" & dropFileName & "' ist eine NORRERIO-4 Datenbank! Sie kann nur mit NORRERIO Version 4 geöffnet werden." & vbNewLine &
+                            MsgBox("Die Datei '" & fileName & "' ist eine NORRERIO-4 Datenbank! Sie kann nur mit NORRERIO Version 4 geöffnet werden." & vbNewLine &
                                    "Benutzen Sie ggf. das Menü 'Bestand->Import/Export->Daten aus NORRERIO4 importieren' um die Daten zu übernehmen.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, header)
                             Return False
                         Case 2 ' Keine NORRERIO4/5/6-Datenbank
                             MsgBox(
-                                   "Die Datei '" & dropFileName & "' ist KEINE NORRERIO Datenbank!" & vbCrLf & vbCrLf &
+                                   "Die Datei '" & fileName & "' ist KEINE NORRERIO Datenbank!" & vbCrLf & vbCrLf &
                                    retVal.Item("message"),
                                    MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, header)
                             Return False
