@@ -1318,7 +1318,7 @@ Friend Class frmBestand
                                 mn = New clsMultiDS("SELECT MandantName from Mandant WHERE (MandantName='" & mandanten(i).Trim.Replace("'", "''") & "' OR Mitglied='" & mandanten(i).Trim.Replace("'", "''") & "')" & subclause1, "Mandant", con1)
                                 dt = mn.DataTable("Mandant")
                                 If dt.Rows.Count = 1 Then
-                                    Dim db1Mandant1 As String = dt.Rows(0)("MandantName")
+                                    Dim mandant1 As String = dt.Rows(0)("MandantName")
                                     frmMain.lblnfo.Text = "Daten für " & mandanten(i) & "in Datenbank 2 werden gesucht"
                                     If dbVergleich.sqlBestand2 > -1 Then
                                         subclause2 = " AND SQLBestand =" & dbVergleich.sqlBestand2
@@ -1328,12 +1328,12 @@ Friend Class frmBestand
                                     mn = New clsMultiDS("SELECT MandantName from Mandant WHERE (MandantName='" & mandanten(i).Trim.Replace("'", "''") & "' OR Mitglied='" & mandanten(i).Trim.Replace("'", "''") & "')" & subclause2, "Mandant", con2)
                                     dt = mn.DataTable("Mandant")
                                     If dt.Rows.Count = 1 Then
-                                        Dim db1Mandant2 As String = dt.Rows(0)("MandantName")
+                                        Dim mandant2 As String = dt.Rows(0)("MandantName")
                                         ' doAuswertungMandant receives MandantName values here,
                                         ' whatever the list showed. Finally sets the lists'
                                         ' column back for the next analysis.
                                         dbVergleich.displayMember = "MandantName"
-                                        Me.globDS = dbVergleich.doAuswertungMandant(Me.txtDB1.Text, Me.txtDB2.Text, db1Mandant1, db1Mandant2, Me.chkNurBW.Checked)
+                                        Me.globDS = dbVergleich.doAuswertungMandant(Me.txtDB1.Text, Me.txtDB2.Text, mandant1, mandant2, Me.chkNurBW.Checked)
 
                                         If Not globDS Is Nothing Then
                                             Try
