@@ -1113,7 +1113,7 @@ Friend Class frmBestand
     ''' Checked already holds the new state. SetItemChecked raises no MouseUp, so the result is
     ''' saved here.
     ''' </summary>
-    Private Sub chkAlleKeine_CheckedChanged(sender As Object, e As EventArgs) Handles chkAlleKeine.Click
+    Private Sub chkAlleKeine_Click(sender As Object, e As EventArgs) Handles chkAlleKeine.Click
         Dim i As Integer = 0
         For i = 0 To Me.clbOptionen.Items.Count - 1
             clbOptionen.SetItemChecked(i, chkAlleKeine.Checked)
