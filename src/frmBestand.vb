@@ -653,20 +653,20 @@ Friend Class frmBestand
 
         ' SQLSERVER
         Dim server As String
-        Dim user As String
-        Dim pass As String
+        Dim datenbank As String
+        Dim anmeldung As String
         Try
             If Me.txtDB1.Text.ToUpper.StartsWith("SQL SERVER") Then
                 ' The text has the form built in cmdSQLServer1_Click, "SQL Server:
                 ' W:source:db:name:date", split on colons. Index 1 is W or S, 2 the source and 3
-                ' the database. They go to getSQLConn as server, user and pass in that order.
-                ' Example: "SQL Server: S:srv:inv:..." gives server "srv", user "inv" and pass
+                ' the database. They go to getSQLConn as server, datenbank and anmeldung in that order.
+                ' Example: "SQL Server: S:srv:inv:..." gives server "srv", datenbank "inv" and anmeldung
                 ' "S". Any error, such as fewer than four parts, is swallowed and privConn1 keeps
                 ' its previous value.
                 server = Me.txtDB1.Text.Split(":")(2).Trim
-                user = Me.txtDB1.Text.Split(":")(3).Trim
-                pass = Me.txtDB1.Text.Split(":")(1).Trim.ToUpper
-                dbVergleich.privConn1 = sqlServer.getSQLConn(server, user, pass, "")
+                datenbank = Me.txtDB1.Text.Split(":")(3).Trim
+                anmeldung = Me.txtDB1.Text.Split(":")(1).Trim.ToUpper
+                dbVergleich.privConn1 = sqlServer.getSQLConn(server, datenbank, anmeldung, "")
             End If
         Catch ex As Exception
 
@@ -680,15 +680,15 @@ Friend Class frmBestand
     Private Sub txtDB2_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtDB2.Validating
         ' SQLSERVER
         Dim server As String
-        Dim user As String
-        Dim pass As String
+        Dim datenbank As String
+        Dim anmeldung As String
         Try
             If Me.txtDB2.Text.ToUpper.StartsWith("SQL SERVER") Then
                 ' Same layout as in txtDB1_Validating, for the second inventory and privConn2.
                 server = Me.txtDB2.Text.Split(":")(2).Trim
-                user = Me.txtDB2.Text.Split(":")(3).Trim
-                pass = Me.txtDB2.Text.Split(":")(1).Trim.ToUpper
-                dbVergleich.privConn2 = sqlServer.getSQLConn(server, user, pass, "")
+                datenbank = Me.txtDB2.Text.Split(":")(3).Trim
+                anmeldung = Me.txtDB2.Text.Split(":")(1).Trim.ToUpper
+                dbVergleich.privConn2 = sqlServer.getSQLConn(server, datenbank, anmeldung, "")
             End If
         Catch ex As Exception
 
@@ -990,30 +990,30 @@ Friend Class frmBestand
     ''' "SQL SERVER" entries are accepted without any check. Files count only with the extension
     ''' .mdb or .accdb, in any case, and only when they exist. isNORRERIO6ValidDB then decides.
     ''' </summary>
-    Private Function isHPRDB(ByVal dropFileName As String) As Boolean
+    Private Function isHPRDB(ByVal fileName As String) As Boolean
         Try
-            If dropFileName.ToUpper.StartsWith("SQL SERVER") Then
+            If fileName.ToUpper.StartsWith("SQL SERVER") Then
                 Return True
             End If
 
-            Dim fileExtension As String = System.IO.Path.GetExtension(dropFileName)
+            Dim fileExtension As String = System.IO.Path.GetExtension(fileName)
             fileExtension = fileExtension.ToLower
             If fileExtension = ".mdb" OrElse
                fileExtension = ".accdb" Then
 
-                If File.Exists(dropFileName) Then
-                    Dim retVal As Collection = isNORRERIO6ValidDB(dropFileName)
+                If File.Exists(fileName) Then
+                    Dim retVal As Collection = isNORRERIO6ValidDB(fileName)
                     ' A ret value other than 1 or 2 also counts as valid. "message" carries the
                     ' reason for code 2.
                     Select Case CShort(retVal.Item("ret"))
                         Case 0 ' Alles OK
                         Case 1 ' NORRERIO Version 4 Datenbank
-                            MsgBox("Die Datei '" & dropFileName & "' ist eine NORRERIO-4 Datenbank! Sie kann nur mit NORRERIO Version 4 geöffnet werden." & vbNewLine &
+                            MsgBox("Die Datei '" & fileName & "' ist eine NORRERIO-4 Datenbank! Sie kann nur mit NORRERIO Version 4 geöffnet werden." & vbNewLine &
                                    "Benutzen Sie ggf. das Menü 'Bestand->Import/Export->Daten aus NORRERIO4 importieren' um die Daten zu übernehmen.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, header)
                             Return False
                         Case 2 ' Keine NORRERIO4/5/6-Datenbank
                             MsgBox(
-                                   "Die Datei '" & dropFileName & "' ist KEINE NORRERIO Datenbank!" & vbCrLf & vbCrLf &
+                                   "Die Datei '" & fileName & "' ist KEINE NORRERIO Datenbank!" & vbCrLf & vbCrLf &
                                    retVal.Item("message"),
                                    MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, header)
                             Return False
@@ -1113,7 +1113,7 @@ Friend Class frmBestand
     ''' Checked already holds the new state. SetItemChecked raises no MouseUp, so the result is
     ''' saved here.
     ''' </summary>
-    Private Sub chkAlleKeine_CheckedChanged(sender As Object, e As EventArgs) Handles chkAlleKeine.Click
+    Private Sub chkAlleKeine_Click(sender As Object, e As EventArgs) Handles chkAlleKeine.Click
         Dim i As Integer = 0
         For i = 0 To Me.clbOptionen.Items.Count - 1
             clbOptionen.SetItemChecked(i, chkAlleKeine.Checked)
@@ -1318,7 +1318,7 @@ Friend Class frmBestand
                                 mn = New clsMultiDS("SELECT MandantName from Mandant WHERE (MandantName='" & mandanten(i).Trim.Replace("'", "''") & "' OR Mitglied='" & mandanten(i).Trim.Replace("'", "''") & "')" & subclause1, "Mandant", con1)
                                 dt = mn.DataTable("Mandant")
                                 If dt.Rows.Count = 1 Then
-                                    Dim db1Mandant1 As String = dt.Rows(0)("MandantName")
+                                    Dim mandant1 As String = dt.Rows(0)("MandantName")
                                     frmMain.lblnfo.Text = "Daten für " & mandanten(i) & "in Datenbank 2 werden gesucht"
                                     If dbVergleich.sqlBestand2 > -1 Then
                                         subclause2 = " AND SQLBestand =" & dbVergleich.sqlBestand2
@@ -1328,12 +1328,12 @@ Friend Class frmBestand
                                     mn = New clsMultiDS("SELECT MandantName from Mandant WHERE (MandantName='" & mandanten(i).Trim.Replace("'", "''") & "' OR Mitglied='" & mandanten(i).Trim.Replace("'", "''") & "')" & subclause2, "Mandant", con2)
                                     dt = mn.DataTable("Mandant")
                                     If dt.Rows.Count = 1 Then
-                                        Dim db1Mandant2 As String = dt.Rows(0)("MandantName")
+                                        Dim mandant2 As String = dt.Rows(0)("MandantName")
                                         ' doAuswertungMandant receives MandantName values here,
                                         ' whatever the list showed. Finally sets the lists'
                                         ' column back for the next analysis.
                                         dbVergleich.displayMember = "MandantName"
-                                        Me.globDS = dbVergleich.doAuswertungMandant(Me.txtDB1.Text, Me.txtDB2.Text, db1Mandant1, db1Mandant2, Me.chkNurBW.Checked)
+                                        Me.globDS = dbVergleich.doAuswertungMandant(Me.txtDB1.Text, Me.txtDB2.Text, mandant1, mandant2, Me.chkNurBW.Checked)
 
                                         If Not globDS Is Nothing Then
                                             Try
