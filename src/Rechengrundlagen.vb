@@ -126,7 +126,6 @@ Module rechengrundlagen
     ''' </summary>
     Friend Sub setSysParAusSupport(code As String, wert As String, bewertungsverfahren As String)
         Dim drRGs As DataRow
-        Dim sEmpty As String = ""
         Try
             If dtRG.Columns.Contains(code) Then
                 drRGs = getDrRg(bewertungsverfahren)
@@ -352,7 +351,7 @@ Module rechengrundlagen
                 ' Columns are matched by caption. The id column is skipped so the database keeps
                 ' its own keys.
                 For Each col In dtRG.Columns
-                    Select Case CStr(col.Caption).ToLower
+                    Select Case col.Caption.ToLower
                         Case "id"
                         Case Else
                             dr(col.Caption) = drVorlagen(col.Caption)
@@ -383,7 +382,7 @@ Module rechengrundlagen
             ' dtRGa has no rows.
             drVorlagen = dtRGa.Rows(0)
             For Each col In dtRGa.Columns
-                Select Case CStr(col.Caption).ToLower
+                Select Case col.Caption.ToLower
                     Case "id"
                     Case Else
                         dr(col.Caption) = drVorlagen(col.Caption)
