@@ -806,11 +806,11 @@ Module systemTabellenPRINOVIK
 
         Dim ersterStichtag As Date
 
-        Dim onlyBund As Boolean
+        Dim ersterStichtagGesetzt As Boolean
         Dim i As Integer
         Dim k As Integer
         ersterStichtag = Nothing
-        onlyBund = False
+        ersterStichtagGesetzt = False
         getAnpassungen = Nothing
 
         If Not Anpassungen.Contains(bundesland) Then
@@ -826,10 +826,10 @@ Module systemTabellenPRINOVIK
                         AblaufAbgekoppelt(i) = dt.Rows(i)("Ab")
 
                         ' Rows are ordered by AB, so the first row holds the earliest decoupling
-                        ' date; onlyBund only records that it has been taken.
-                        If Not onlyBund Then
+                        ' date; ersterStichtagGesetzt only records that it has been taken.
+                        If Not ersterStichtagGesetzt Then
                             ersterStichtag = dt.Rows(i)("Ab")
-                            onlyBund = True
+                            ersterStichtagGesetzt = True
                         End If
 
                     Next
