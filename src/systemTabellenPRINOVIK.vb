@@ -113,13 +113,13 @@ Module systemTabellenPRINOVIK
     Friend Function getRentenwert(Stichtag As Date, Bundesland As String) As Single
         Dim dt As DataTable
         Dim region As String
-        Static AmtdRentenwert As Collection = New Collection
+        Static aRentenwert As Collection = New Collection
         If PrConst.bundesLandOst.Contains(Bundesland) Then
             region = "Ost"
         Else
             region = "West"
         End If
-        If Not AmtdRentenwert.Contains(region & Stichtag) Then
+        If Not aRentenwert.Contains(region & Stichtag) Then
 
             Try
                 ' Builds an eight-digit yyyyMMdd key from the stored date and compares it with the
@@ -132,7 +132,7 @@ Module systemTabellenPRINOVIK
                 If dt.Rows.Count <> 1 Then
                     MsgBox("Fehler")
                 Else
-                    AmtdRentenwert.Add(dt.Rows(0)(region), region & Stichtag)
+                    aRentenwert.Add(dt.Rows(0)(region), region & Stichtag)
                 End If
                 mds.deleteTable("Rentenwert")
             Catch ex As Exception
@@ -142,8 +142,8 @@ Module systemTabellenPRINOVIK
 
             End Try
         End If
-        If Not AmtdRentenwert.Contains(region & Stichtag) Then Return 0
-        Return AmtdRentenwert(region & Stichtag)
+        If Not aRentenwert.Contains(region & Stichtag) Then Return 0
+        Return aRentenwert(region & Stichtag)
     End Function
 
 
