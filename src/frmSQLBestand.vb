@@ -82,7 +82,7 @@ Friend Class frmSQLBestand
     ''' <summary>
     ''' Clears the outputs so the caller sees no selection.
     ''' </summary>
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles cmdcancel.Click
+    Private Sub cmdcancel_Click(sender As Object, e As EventArgs) Handles cmdcancel.Click
         SQLBestandsName = ""
         SQLBestandStichtag = ""
         cancel = True
@@ -90,7 +90,7 @@ Friend Class frmSQLBestand
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles cmdOpen.Click
+    Private Sub cmdOpen_Click(sender As Object, e As EventArgs) Handles cmdOpen.Click
         If lstBestand.Text = "" Then
             MsgBox("Bestand auswählen", MsgBoxStyle.Information, header)
             Exit Sub
@@ -131,7 +131,7 @@ Friend Class frmSQLBestand
     End Sub
 
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles cmdcance.Click
+    Private Sub cmdcance_Click(sender As Object, e As EventArgs) Handles cmdcance.Click
         pnlSelect.Visible = True
         pnlnew.Visible = False
     End Sub
