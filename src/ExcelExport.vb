@@ -163,29 +163,29 @@ Friend Module ExcelExport
     End Function
 
     Private Sub copyToClipboard(dt As DataTable, withHeader As Boolean)
-        Dim headerText As New System.Text.StringBuilder
+        Dim clipText As New System.Text.StringBuilder
         Dim col As DataColumn
         Dim row As DataRow
         ' An error while building the text is skipped and the next statement runs.
         On Error Resume Next
         If withHeader Then
             For Each col In dt.Columns
-                headerText.Append(col.Caption & vbTab)
+                clipText.Append(col.Caption & vbTab)
             Next
-            headerText.Append(vbNewLine)
+            clipText.Append(vbNewLine)
         End If
 
         For Each row In dt.Rows
             For Each col In dt.Columns
                 ' Every field, including the last in a row, is followed by a tab. Excel splits the
                 ' pasted text on tabs and line breaks.
-                headerText.Append(row(col.ColumnName) & vbTab)
+                clipText.Append(row(col.ColumnName) & vbTab)
             Next
-            headerText.Append(vbNewLine)
+            clipText.Append(vbNewLine)
         Next
         ' A clipboard that cannot be set (busy, or no text at all) goes to the caller's message, so
         ' the caller does not paste what the clipboard held before.
         On Error GoTo 0
-        My.Computer.Clipboard.SetText(headerText.ToString)
+        My.Computer.Clipboard.SetText(clipText.ToString)
     End Sub
 End Module
