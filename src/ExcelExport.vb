@@ -20,7 +20,7 @@ Friend Module ExcelExport
     Friend Sub doExcelExport(reportDocument As FastReportViewer.FRViewer)
         Dim wrk As frmExportExcel
         Dim ich As Integer
-        Dim obj As Object
+        Dim sheet As Object
         Dim col As DataColumn
         Dim colColl As Collection
         Dim withHeader As Boolean
@@ -33,8 +33,8 @@ Friend Module ExcelExport
         Try
             wrk.init(reportDocument)
             wrk.ShowDialog()
-            obj = wrk.workSheet
-            If obj Is Nothing Then
+            sheet = wrk.workSheet
+            If sheet Is Nothing Then
                 Exit Sub
             End If
             withHeader = wrk.withHeader
@@ -104,11 +104,11 @@ Friend Module ExcelExport
             End Select
 
             copyToClipboard(data, withHeader)
-            obj.Activate()
-            With obj.Range(wrk.getBeginCell())
+            sheet.Activate()
+            With sheet.Range(wrk.getBeginCell())
                 .Select()
             End With
-            obj.Paste()
+            sheet.Paste()
         Catch Ex As Exception
             MsgBox("Fehler in Zeile 96: " & Ex.Message, MsgBoxStyle.Exclamation, Baustein.header)
         Finally
