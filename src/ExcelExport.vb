@@ -139,7 +139,7 @@ Friend Module ExcelExport
         view = dt.DefaultView
         view.Sort = "age"
         For ichFrom = 0 To view.Count - 1
-            row = CType(view(ichFrom).Row, DataRow)
+            row = view(ichFrom).Row
             age = CType(row("age"), Integer)
             ' The filter finds the summed row already made for this age. Without it, each source
             ' row would start a new row instead of adding to that age's total.
