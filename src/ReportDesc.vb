@@ -20,7 +20,7 @@ Module ReportDesc
             Exit Sub
         End If
         For i = 1 To col.Count
-            If col(i).ToString.Substring(col(i).ToString.IndexOf("|") + 1).CompareTo(text.Substring(text.ToString.IndexOf("|") + 1)) > -1 Then Exit For
+            If col(i).ToString.Substring(col(i).ToString.IndexOf("|") + 1).CompareTo(text.Substring(text.IndexOf("|") + 1)) > -1 Then Exit For
         Next
         If i > col.Count Then
             col.Add(text, text)
