@@ -81,15 +81,15 @@ Public Class frmExtendedOptions
         ' Einstellungen übernehmen...
         My.Settings.ExtendedDelDB = chkDeleteDatabases.Checked
 
-        Dim tmpName As New StringBuilder
+        Dim tmpParams As New StringBuilder
         For Each tmpRow As DataGridViewRow In dgvSorting.Rows
             If tmpRow.Cells(1).Value = True Then
                 ' Only checked rows are saved, in grid order, each followed by "|", e.g.
                 ' "zins|heubeck|".
-                tmpName.Append(tmpRow.Cells(0).Value).Append("|")
+                tmpParams.Append(tmpRow.Cells(0).Value).Append("|")
             End If
         Next
-        My.Settings.ExtendedParams = tmpName.ToString
+        My.Settings.ExtendedParams = tmpParams.ToString
     End Sub
 
 End Class
