@@ -20,7 +20,7 @@ Friend Module ExcelExport
     Friend Sub doExcelExport(reportDocument As FastReportViewer.FRViewer)
         Dim wrk As frmExportExcel
         Dim ich As Integer
-        Dim obj As Object
+        Dim sheet As Object
         Dim col As DataColumn
         Dim colColl As Collection
         Dim withHeader As Boolean
@@ -33,8 +33,8 @@ Friend Module ExcelExport
         Try
             wrk.init(reportDocument)
             wrk.ShowDialog()
-            obj = wrk.workSheet
-            If obj Is Nothing Then
+            sheet = wrk.workSheet
+            If sheet Is Nothing Then
                 Exit Sub
             End If
             withHeader = wrk.withHeader
@@ -104,11 +104,11 @@ Friend Module ExcelExport
             End Select
 
             copyToClipboard(data, withHeader)
-            obj.Activate()
-            With obj.Range(wrk.getBeginCell())
+            sheet.Activate()
+            With sheet.Range(wrk.getBeginCell())
                 .Select()
             End With
-            obj.Paste()
+            sheet.Paste()
         Catch Ex As Exception
             MsgBox("Fehler in Zeile 96: " & Ex.Message, MsgBoxStyle.Exclamation, Baustein.header)
         Finally
@@ -139,7 +139,7 @@ Friend Module ExcelExport
         view = dt.DefaultView
         view.Sort = "age"
         For ichFrom = 0 To view.Count - 1
-            row = CType(view(ichFrom).Row, DataRow)
+            row = view(ichFrom).Row
             age = CType(row("age"), Integer)
             ' The filter finds the summed row already made for this age. Without it, each source
             ' row would start a new row instead of adding to that age's total.
@@ -163,29 +163,29 @@ Friend Module ExcelExport
     End Function
 
     Private Sub copyToClipboard(dt As DataTable, withHeader As Boolean)
-        Dim headerText As New System.Text.StringBuilder
+        Dim clipText As New System.Text.StringBuilder
         Dim col As DataColumn
         Dim row As DataRow
         ' An error while building the text is skipped and the next statement runs.
         On Error Resume Next
         If withHeader Then
             For Each col In dt.Columns
-                headerText.Append(col.Caption & vbTab)
+                clipText.Append(col.Caption & vbTab)
             Next
-            headerText.Append(vbNewLine)
+            clipText.Append(vbNewLine)
         End If
 
         For Each row In dt.Rows
             For Each col In dt.Columns
                 ' Every field, including the last in a row, is followed by a tab. Excel splits the
                 ' pasted text on tabs and line breaks.
-                headerText.Append(row(col.ColumnName) & vbTab)
+                clipText.Append(row(col.ColumnName) & vbTab)
             Next
-            headerText.Append(vbNewLine)
+            clipText.Append(vbNewLine)
         Next
         ' A clipboard that cannot be set (busy, or no text at all) goes to the caller's message, so
         ' the caller does not paste what the clipboard held before.
         On Error GoTo 0
-        My.Computer.Clipboard.SetText(headerText.ToString)
+        My.Computer.Clipboard.SetText(clipText.ToString)
     End Sub
 End Module
