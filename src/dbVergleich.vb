@@ -41,8 +41,8 @@ Module dbVergleich
         Dim privConnAkt As clsConn
         Dim privConnVj As clsConn
 
-        Dim vjbw As String
-        Dim aktbw As String
+        Dim vorlage1 As String
+        Dim vorlage2 As String
         Dim sakt As String
         Dim svj As String
 
@@ -69,23 +69,23 @@ Module dbVergleich
                     ' is done for stock 2 below.
                     norrerio5Conn = privConn1
                     stichtagAkt = getStichtag(privConn1)
-                    vjbw = getSysPar("aktVorlage60", "")
+                    vorlage1 = getSysPar("aktVorlage60", "")
                     ' aktgespeichert is true only when aktVorlage60 is set. When it falls back to
                     ' aktVorlage it is false.
                     aktgespeichert = True
-                    If vjbw = "" Then
+                    If vorlage1 = "" Then
                         aktgespeichert = False
-                        vjbw = getSysPar("aktVorlage", "")
+                        vorlage1 = getSysPar("aktVorlage", "")
                     End If
 
 
                     norrerio5Conn = privConn2
                     stichtagVJ = getStichtag(privConn2)
-                    aktbw = getSysPar("aktVorlage60", "")
+                    vorlage2 = getSysPar("aktVorlage60", "")
                     vjgespeichert = True
-                    If aktbw = "" Then
+                    If vorlage2 = "" Then
                         vjgespeichert = False
-                        aktbw = getSysPar("aktVorlage", "")
+                        vorlage2 = getSysPar("aktVorlage", "")
                     End If
 
                     ' The stock with the later reference date always becomes "akt" and the other
@@ -95,8 +95,8 @@ Module dbVergleich
                         vgl.AppendLine(("Auswertung zum " & stichtagAkt))
                         privConnVj = privConn2
                         privConnAkt = privConn1
-                        sakt = vjbw
-                        svj = aktbw
+                        sakt = vorlage1
+                        svj = vorlage2
                         sqlBestandVJ = sqlBestand2
                         sqlBestandAKT = sqlBestand1
 
@@ -109,7 +109,7 @@ Module dbVergleich
 
                         ' A template named in this list forces present values for that side; any
                         ' other template follows the useBw argument.
-                        Select Case vjbw
+                        Select Case vorlage1
                             Case "BilMoG", "PUC", "HGB Anwartschaftsbarwertverfahren (PUC)", "IFRS (IAS 19) Anwartschaftsbarwertverfahren"
 
                                 useBWAkt = True
@@ -117,7 +117,7 @@ Module dbVergleich
                                 useBWAkt = useBw
                         End Select
 
-                        Select Case aktbw
+                        Select Case vorlage2
                             Case "BilMoG", "PUC", "HGB Anwartschaftsbarwertverfahren (PUC)", "IFRS (IAS 19) Anwartschaftsbarwertverfahren"
                                 useBWVJ = True
                             Case Else
@@ -140,19 +140,19 @@ Module dbVergleich
 
                         sqlBestandVJ = sqlBestand1
                         sqlBestandAKT = sqlBestand2
-                        sakt = aktbw
-                        svj = vjbw
+                        sakt = vorlage2
+                        svj = vorlage1
                         erg = auswSyspar.setSysparDS(erg, "Bestand1", db1)
                         erg = auswSyspar.setSysparDS(erg, "Bestand2", db2)
                         mdvj = mandant1
                         mdakt = mandant2
 
-                        If aktbw = "BilMoG" OrElse aktbw = "PUC" OrElse aktbw = "HGB Anwartschaftsbarwertverfahren (PUC)" OrElse aktbw = "IFRS (IAS 19) Anwartschaftsbarwertverfahren" Then
+                        If vorlage2 = "BilMoG" OrElse vorlage2 = "PUC" OrElse vorlage2 = "HGB Anwartschaftsbarwertverfahren (PUC)" OrElse vorlage2 = "IFRS (IAS 19) Anwartschaftsbarwertverfahren" Then
                             useBWAkt = True
                         Else
                             useBWAkt = useBw
                         End If
-                        If vjbw = "BilMoG" OrElse vjbw = "PUC" OrElse vjbw = "HGB Anwartschaftsbarwertverfahren (PUC)" OrElse vjbw = "IFRS (IAS 19) Anwartschaftsbarwertverfahren" Then
+                        If vorlage1 = "BilMoG" OrElse vorlage1 = "PUC" OrElse vorlage1 = "HGB Anwartschaftsbarwertverfahren (PUC)" OrElse vorlage1 = "IFRS (IAS 19) Anwartschaftsbarwertverfahren" Then
                             useBWVJ = True
                         Else
                             useBWVJ = useBw
