@@ -30,7 +30,6 @@ Module dbVergleich
     'Stellt die Hauptsteuerung für den Vergleich dar
     Friend Function doAuswertungMandant(db1 As String, db2 As String, mandant1 As String, mandant2 As String, useBw As Boolean) As ds
         Dim erg As New ds
-        Dim x As System.Data.DataTable
         'Vjgespeichert> gibt an welche Version unter VJ gespeichert wird. aktgespreichert gibt an, welche Version unter akt gespeichert wird. Nur für den 
         'Export der Werte aus der Datenbank wichtig
         Dim vjgespeichert As Boolean
@@ -277,7 +276,6 @@ Module dbVergleich
                     erg = auswSyspar.setSysparDS(erg, "Vj", CStr(stichtagVJ))
                     erg = auswSyspar.setSysparDS(erg, "useBWAkt", CStr(useBWAkt))
                     erg = auswSyspar.setSysparDS(erg, "useBWVj", CStr(useBWVJ))
-                    x = erg.Tables("Person")
                     Return erg
                 End If
             End If
