@@ -339,9 +339,8 @@ Module dbVergleich
             Dim mid As Long
 
             'Mandanten bearbeiten
-            Dim gefilterteKol As String = displayMember
             ' displayMember decides whether the client is matched by MandantName or by mitglied.
-            Select Case gefilterteKol
+            Select Case displayMember
                 Case "MandantName"
                     md = New clsMultiDS("select top 1 id,MandantName from mandant where mandantname='" & mandant1 & "'" & s, "mandant", conn)
 
