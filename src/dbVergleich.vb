@@ -551,7 +551,7 @@ Module dbVergleich
     ''' Fills BWVerlauf with per-date totals from persTW. The VJ values create the rows, and the akt
     ''' values are then written onto the row with the same Stichtag.
     ''' </summary>
-    Friend Function doAuswBesonderheiten(connVJ As clsConn, connAkt As clsConn, mandantVj As String, mandantAkt As String, ds As ds, vj As Date, akt As Date) As ds
+    Friend Function doAuswBWVerlaufMandantname(connVJ As clsConn, connAkt As clsConn, mandantVj As String, mandantAkt As String, ds As ds, vj As Date, akt As Date) As ds
         Dim rp As DataTable = ds.Tables("BWVerlauf")
         Dim rpV As DataView = rp.DefaultView
 
