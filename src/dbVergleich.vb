@@ -555,7 +555,6 @@ Module dbVergleich
         Dim rp As DataTable = ds.Tables("BWVerlauf")
         Dim rpV As DataView = rp.DefaultView
 
-        Dim k As Integer = 0
 
         Dim sql As String
         Dim i As Integer = 0
