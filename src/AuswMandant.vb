@@ -27,8 +27,8 @@ Module auswMandant
         ' This local shadows the module field, so clearing the field in doVGLMandantRG does not
         ' affect the table used here.
         Dim dtDS As DataTable
-        Dim mandantVjA As String
-        Dim mandantAktA As String
+        Dim mandantnameVj As String
+        Dim mitgliedVj As String
         Dim mds As clsMultiDS
         Dim idVj As Int64
         Dim idAkt As Int64
@@ -171,13 +171,13 @@ Module auswMandant
 
             Try
 
-                For Each rowAkt In dtMandantenVj.Rows
+                For Each rowVJ In dtMandantenVj.Rows
 
                     ' The key is member and name joined by a space, then trimmed. The second loop
                     ' builds the same key to detect current clients already seen here.
-                    mandantName = (rowAkt.Item("Mitglied") & " " & rowAkt.Item("mandantname")).ToString.Trim
-                    mandantVjA = (rowAkt.Item("mandantname") & " ").ToString.Replace("'", "''")
-                    mandantAktA = rowAkt.Item("Mitglied") & " "
+                    mandantName = (rowVJ.Item("Mitglied") & " " & rowVJ.Item("mandantname")).ToString.Trim
+                    mandantnameVj = (rowVJ.Item("mandantname") & " ").ToString.Replace("'", "''")
+                    mitgliedVj = rowVJ.Item("Mitglied") & " "
                     ' Collection.Add throws on an existing key. Two previous-year clients with the
                     ' same member and name therefore end in the message below and Nothing.
                     mandantenColl.Add(mandantName, mandantName)
@@ -187,7 +187,7 @@ Module auswMandant
 
                     ' Name and member must both match. A client whose name or member changed
                     ' counts as dropped here and as added in the second loop.
-                    Dim foundRows() As DataRow = dtMandantenAKT.Select("mandantname='" & mandantVjA & "' AND Mitglied='" & mandantAktA & "'")
+                    Dim foundRows() As DataRow = dtMandantenAKT.Select("mandantname='" & mandantnameVj & "' AND Mitglied='" & mitgliedVj & "'")
 
                     If foundRows.Length = 0 Then
 
@@ -195,27 +195,27 @@ Module auswMandant
 
                             newDRow = dtDS.NewRow
                             dtDS.Rows.Add(newDRow)
-                            newDRow.Item("Mandantname") = rowAkt.Item("MandantName")
+                            newDRow.Item("Mandantname") = rowVJ.Item("MandantName")
                             newDRow.Item("Akt") = "entfallen"
                             newDRow.Item("Vj") = ""
                             newDRow.Item("parameter") = ""
                             ' A current id of -1 finds no sum row, so the current value becomes 0.
-                            ds = addMandantRck(ds, dtBWvj, dtBWAkt, mandantName, rowAkt.Item("id"), -1)
+                            ds = addMandantRck(ds, dtBWvj, dtBWAkt, mandantName, rowVJ.Item("id"), -1)
 
                         End If
                     Else
 
 
-                        idAkt = CType(rowAkt.Item("id"), Int64)
-                        idVj = foundRows(0).Item("id")
+                        idVj = CType(rowVJ.Item("id"), Int64)
+                        idAkt = foundRows(0).Item("id")
                         If useVGLExRgs = True Then
-                            ds = doVGLMandantRG(ds, idAkt, idVj, rowAkt, foundRows(0))
+                            ds = doVGLMandantRG(ds, idVj, idAkt, rowVJ, foundRows(0))
                             If ds Is Nothing Then Return Nothing
                         End If
 
                         If useBewegung = True Then
 
-                            ds = addMandantRck(ds, dtBWvj, dtBWAkt, mandantName, rowAkt.Item("id"), foundRows(0).Item("id"))
+                            ds = addMandantRck(ds, dtBWvj, dtBWAkt, mandantName, rowVJ.Item("id"), foundRows(0).Item("id"))
 
                         End If
 
@@ -234,9 +234,9 @@ Module auswMandant
             Try
 
                 ' Current-year clients whose key was not seen in the first loop are new.
-                For Each rowVJ In dtMandantenAKT.Rows
+                For Each rowAkt In dtMandantenAKT.Rows
 
-                    mandantName = (rowVJ.Item("Mitglied") & " " & rowVJ.Item("mandantname")).ToString.Trim
+                    mandantName = (rowAkt.Item("Mitglied") & " " & rowAkt.Item("mandantname")).ToString.Trim
                     Baustein.frmMain.pgInfo.Value += 1
 
                     If mandantenColl.Contains(mandantName) = False Then
@@ -252,7 +252,7 @@ Module auswMandant
                             newDRow.Item("Vj") = ""
                             newDRow.Item("parameter") = ""
                             ' A previous id of -1 gives a previous value of 0.
-                            ds = addMandantRck(ds, dtBWvj, dtBWAkt, mandantName, -1, rowVJ.Item("id"))
+                            ds = addMandantRck(ds, dtBWvj, dtBWAkt, mandantName, -1, rowAkt.Item("id"))
                             If ds Is Nothing Then Return Nothing
 
                         End If
