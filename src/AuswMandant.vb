@@ -23,7 +23,6 @@ Module auswMandant
         Dim dtBWAkt As DataTable = Nothing
         Dim dtMandantenAKT As DataTable
         Dim dtMandantenVj As DataTable
-        Dim mandantT As DataTable
         ' This local shadows the module field, so clearing the field in doVGLMandantRG does not
         ' affect the table used here.
         Dim dtDS As DataTable
@@ -70,14 +69,14 @@ Module auswMandant
                             ' Quotes are doubled so that names containing apostrophes stay within
                             ' one SQL literal.
                             mds = New clsMultiDS("select * from mandant where mandantname='" & Replace(mandantVj, "'", "''") & "'" & selVJ, "mandant", connVJ, False, Nothing, False)
-                            mandantT = mds.DataTable("mandant")
+                            dtMandantenVj = mds.DataTable("mandant")
                             mds = New clsMultiDS("select * from mandant where mandantname='" & Replace(mandantAkt, "'", "''") & "'" & selAkt, "mandant", connAkt, False, Nothing, False)
                             dtMandantenAKT = mds.DataTable("mandant")
 
                         Case Else
 
                             mds = New clsMultiDS("select * from mandant where mitglied='" & Replace(mandantVj, "'", "''") & "'" & selVJ, "mandant", connVJ, False, Nothing, False)
-                            mandantT = mds.DataTable("mandant")
+                            dtMandantenVj = mds.DataTable("mandant")
                             mds = New clsMultiDS("select * from mandant where mitglied='" & Replace(mandantAkt, "'", "''") & "'" & selAkt, "mandant", connAkt, False, Nothing, False)
                             dtMandantenAKT = mds.DataTable("mandant")
 
@@ -99,7 +98,7 @@ Module auswMandant
                     End If
 
                     mds = New clsMultiDS("select * from mandant" & selVJ, "mandant", connVJ, False, Nothing, False)
-                    mandantT = mds.DataTable("mandant")
+                    dtMandantenVj = mds.DataTable("mandant")
                     mds = New clsMultiDS("select * from mandant" & selAkt, "mandant", connAkt, False, Nothing, False)
                     dtMandantenAKT = mds.DataTable("mandant")
 
@@ -161,7 +160,6 @@ Module auswMandant
 
 
             dtDS = ds.Tables("Mandant")
-            dtMandantenVj = mandantT
 
             Baustein.frmMain.pgInfo.Value = 0
             ' Each of the two loops below advances once per row, so the bar ends exactly at
