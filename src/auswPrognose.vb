@@ -49,8 +49,8 @@ Module auswPrognose
             Dim stamtDateNameVj As String
             Dim folgejahrNameVj As String
             Dim drAktArr() As DataRow
-            Dim midVj As Long
-            Dim midAkt As Long
+            Dim idVj As Long
+            Dim idAkt As Long
             Dim feldName As String
 
             ' Columns are checked per database, because either year may have gueltig, stichtag or
@@ -126,9 +126,9 @@ Module auswPrognose
                     End If
                 Else
                     ' Only the first current row with this date is compared.
-                    midVj = drVJ("id")
-                    midAkt = drAktArr(0)("id")
-                    ds = doVGLPrognose(ds, midVj, midAkt, connVj, connAkt, feldName)
+                    idVj = drVJ("id")
+                    idAkt = drAktArr(0)("id")
+                    ds = doVGLPrognose(ds, idVj, idAkt, connVj, connAkt, feldName)
                     ' Nothing means doVGLPrognose has already shown its error.
                     If ds Is Nothing Then
                         Return ds
@@ -179,7 +179,7 @@ Module auswPrognose
     ''' Reloads one row per year by id and appends a row for each group whose value changed, plus
     ''' one when abStichtag switched.
     ''' </summary>
-    Friend Function doVGLPrognose(ByVal ds As ds, ByVal midVj As Long, ByVal midAkt As Long,
+    Friend Function doVGLPrognose(ByVal ds As ds, ByVal idVj As Long, ByVal idAkt As Long,
                                   ByVal connVj As clsConn, ByVal connAkt As clsConn,
                                   ByVal feldVj As String) As ds
         Dim wertVj As Double
@@ -190,8 +190,8 @@ Module auswPrognose
 
         Try
             dtDS = ds.Tables("prognose")
-            dtVJ = New clsMultiDS("Select * from prognose where id=" & midVj, "prognose", connVj, False, Nothing, False).DataTable("prognose")
-            dtAkt = New clsMultiDS("Select * from prognose where id=" & midAkt, "prognose", connAkt, False, Nothing, False).DataTable("prognose")
+            dtVJ = New clsMultiDS("Select * from prognose where id=" & idVj, "prognose", connVj, False, Nothing, False).DataTable("prognose")
+            dtAkt = New clsMultiDS("Select * from prognose where id=" & idAkt, "prognose", connAkt, False, Nothing, False).DataTable("prognose")
 
 
             ' Throws if an id no longer exists, and the function then returns Nothing.
