@@ -44,10 +44,10 @@ Module auswPrognose
             dtVJ = New clsMultiDS("Select * from prognose " & whereVJ, "prognose", connVj, False, Nothing, False).DataTable("prognose")
             dtAkt = New clsMultiDS("Select * from prognose " & whereAkt, "prognose", connAkt, False, Nothing, False).DataTable("prognose")
 
-            Dim stamtDateName As String
-            Dim folgejahrName As String
-            Dim stamtDateNameVj As String
-            Dim folgejahrNameVj As String
+            Dim gueltigName As String
+            Dim stichtagName As String
+            Dim gueltigNameVj As String
+            Dim stichtagNameVj As String
             Dim drAktArr() As DataRow
             Dim idVj As Long
             Dim idAkt As Long
@@ -56,25 +56,25 @@ Module auswPrognose
             ' Columns are checked per database, because either year may have gueltig, stichtag or
             ' both. An empty name keeps that column out of the filter built below.
             If dtAkt.Columns.Contains("gueltig") = True Then
-                stamtDateName = "gueltig"
+                gueltigName = "gueltig"
             Else
-                stamtDateName = ""
+                gueltigName = ""
             End If
             If dtAkt.Columns.Contains("stichtag") = True Then
-                folgejahrName = "stichtag"
+                stichtagName = "stichtag"
             Else
-                folgejahrName = ""
+                stichtagName = ""
             End If
 
             If dtVJ.Columns.Contains("gueltig") = True Then
-                stamtDateNameVj = "gueltig"
+                gueltigNameVj = "gueltig"
             Else
-                stamtDateNameVj = ""
+                gueltigNameVj = ""
             End If
             If dtVJ.Columns.Contains("stichtag") = True Then
-                folgejahrNameVj = "stichtag"
+                stichtagNameVj = "stichtag"
             Else
-                folgejahrNameVj = ""
+                stichtagNameVj = ""
             End If
 
             For Each drVJ In dtVJ.Rows
@@ -91,17 +91,17 @@ Module auswPrognose
                 Baustein.frmMain.lblnfo.Text = "Prüfe Prognose zum " & stichtag
                 Application.DoEvents()
                 Dim where As String = ""
-                If stamtDateName <> "" Then
+                If gueltigName <> "" Then
                     ' Dates match as text, so both years must store them in the same format to
                     ' pair up. If neither column exists, the filter stays empty and Select returns
                     ' every current row.
-                    where = stamtDateName & "='" & stichtag & "'"
+                    where = gueltigName & "='" & stichtag & "'"
                 End If
-                If folgejahrName <> "" Then
+                If stichtagName <> "" Then
                     If where <> "" Then
                         where = where & " OR "
                     End If
-                    where = where & folgejahrName & "='" & stichtag & "'"
+                    where = where & stichtagName & "='" & stichtag & "'"
                 End If
                 drAktArr = dtAkt.Select(where)
                 ' A date missing in the current year is listed with Akt 0, once per group flag
