@@ -132,7 +132,7 @@ Module auswRGAllgemein
     ''' SQLBestand count, or all mandants when it is -1.
     ''' </summary>
     Private Function openAuswDBRG(ByVal conn As clsConn, ByVal mandant1 As String, ByVal isAkt As Boolean) As clsMultiDS
-        Dim dsMultiVJ As clsMultiDS
+        Dim mds As clsMultiDS
         Dim mid As Long
         Dim whereSqlBestand As String
         If mandant1 <> "" Then
@@ -155,13 +155,13 @@ Module auswRGAllgemein
                 Case "MandantName"
                     ' Without ORDER BY, top 1 leaves open which mandant is taken when several
                     ' match.
-                    dsMultiVJ = New clsMultiDS("select top 1 id from mandant where mandantname='" & Replace(mandant1, "'", "''") & "'" & whereSqlBestand, "mandant", conn, False, Nothing, True)
+                    mds = New clsMultiDS("select top 1 id from mandant where mandantname='" & Replace(mandant1, "'", "''") & "'" & whereSqlBestand, "mandant", conn, False, Nothing, True)
                 Case Else
-                    dsMultiVJ = New clsMultiDS("select top 1 id from mandant where mitglied='" & Replace(mandant1, "'", "''") & "'" & whereSqlBestand, "mandant", conn, False, Nothing, True)
+                    mds = New clsMultiDS("select top 1 id from mandant where mitglied='" & Replace(mandant1, "'", "''") & "'" & whereSqlBestand, "mandant", conn, False, Nothing, True)
             End Select
             ' Throws when no mandant matches, and the caller's Catch then returns Nothing.
-            mid = dsMultiVJ.DataTable("mandant").Rows(0)("id")
-            dsMultiVJ.Add("select persid ,ergbundesland from perserg where persid in (select id from person where mid=" & mid & " AND (Personengruppe='ehem. Aktive(r)' OR Personengruppe='Aktive(r)' ) AND Status = 'OK' )", "Perserg", False, Nothing, False)
+            mid = mds.DataTable("mandant").Rows(0)("id")
+            mds.Add("select persid ,ergbundesland from perserg where persid in (select id from person where mid=" & mid & " AND (Personengruppe='ehem. Aktive(r)' OR Personengruppe='Aktive(r)' ) AND Status = 'OK' )", "Perserg", False, Nothing, False)
         Else
             If isAkt = True Then
                 If dbVergleich.sqlBestandAKT > -1 Then
@@ -176,10 +176,10 @@ Module auswRGAllgemein
                     whereSqlBestand = ""
                 End If
             End If
-            dsMultiVJ = New clsMultiDS("select persid,ergbundesland from perserg where persid in (select id from person where (Personengruppe='ehem. Aktive(r)' OR Personengruppe='Aktive(r)' ) AND Status = 'OK'" & whereSqlBestand & ")", "Perserg", conn, False, Nothing, True)
+            mds = New clsMultiDS("select persid,ergbundesland from perserg where persid in (select id from person where (Personengruppe='ehem. Aktive(r)' OR Personengruppe='Aktive(r)' ) AND Status = 'OK'" & whereSqlBestand & ")", "Perserg", conn, False, Nothing, True)
         End If
 
-        Return dsMultiVJ
+        Return mds
 
     End Function
 
