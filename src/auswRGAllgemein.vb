@@ -190,7 +190,7 @@ Module auswRGAllgemein
     Private Function getBesoldungsTabelle(ds As ds, dtPersErgVJ As DataTable, dtPersErgAkt As DataTable) As ds
         Dim colBLAKt As New Collection
         Dim colBLVJ As New Collection
-        Dim colBlAll As New Collection
+        Dim colBLBeide As New Collection
         Dim drArr() As DataRow
 
         ' Nulls are skipped. The value doubles as key, so each table is kept once.
@@ -211,21 +211,21 @@ Module auswRGAllgemein
 
         For i = 1 To colBLVJ.Count
             If colBLAKt.Contains(colBLVJ.Item(i)) Then
-                colBlAll.Add(colBLVJ.Item(i), colBLVJ.Item(i))
+                colBLBeide.Add(colBLVJ.Item(i), colBLVJ.Item(i))
 
             End If
         Next
 
         For i = 1 To colBLAKt.Count
-            If colBLVJ.Contains(colBLAKt.Item(i)) AndAlso colBlAll.Contains(colBLAKt.Item(i)) = False Then
-                colBlAll.Add(colBLAKt.Item(i), colBLAKt.Item(i))
+            If colBLVJ.Contains(colBLAKt.Item(i)) AndAlso colBLBeide.Contains(colBLAKt.Item(i)) = False Then
+                colBLBeide.Add(colBLAKt.Item(i), colBLAKt.Item(i))
             End If
         Next
 
         ' Tables found in both years are removed by key, leaving only the one-sided ones.
-        For i = 1 To colBlAll.Count
-            colBLVJ.Remove(colBlAll.Item(i))
-            colBLAKt.Remove(colBlAll.Item(i))
+        For i = 1 To colBLBeide.Count
+            colBLVJ.Remove(colBLBeide.Item(i))
+            colBLAKt.Remove(colBLBeide.Item(i))
         Next
 
         If colBLAKt.Count > 0 Or colBLVJ.Count > 0 Then
