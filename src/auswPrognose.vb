@@ -44,37 +44,37 @@ Module auswPrognose
             dtVJ = New clsMultiDS("Select * from prognose " & whereVJ, "prognose", connVj, False, Nothing, False).DataTable("prognose")
             dtAkt = New clsMultiDS("Select * from prognose " & whereAkt, "prognose", connAkt, False, Nothing, False).DataTable("prognose")
 
-            Dim stamtDateName As String
-            Dim folgejahrName As String
-            Dim stamtDateNameVj As String
-            Dim folgejahrNameVj As String
+            Dim gueltigName As String
+            Dim stichtagName As String
+            Dim gueltigNameVj As String
+            Dim stichtagNameVj As String
             Dim drAktArr() As DataRow
-            Dim midVj As Long
-            Dim midAkt As Long
+            Dim idVj As Long
+            Dim idAkt As Long
             Dim feldName As String
 
             ' Columns are checked per database, because either year may have gueltig, stichtag or
             ' both. An empty name keeps that column out of the filter built below.
             If dtAkt.Columns.Contains("gueltig") = True Then
-                stamtDateName = "gueltig"
+                gueltigName = "gueltig"
             Else
-                stamtDateName = ""
+                gueltigName = ""
             End If
             If dtAkt.Columns.Contains("stichtag") = True Then
-                folgejahrName = "stichtag"
+                stichtagName = "stichtag"
             Else
-                folgejahrName = ""
+                stichtagName = ""
             End If
 
             If dtVJ.Columns.Contains("gueltig") = True Then
-                stamtDateNameVj = "gueltig"
+                gueltigNameVj = "gueltig"
             Else
-                stamtDateNameVj = ""
+                gueltigNameVj = ""
             End If
             If dtVJ.Columns.Contains("stichtag") = True Then
-                folgejahrNameVj = "stichtag"
+                stichtagNameVj = "stichtag"
             Else
-                folgejahrNameVj = ""
+                stichtagNameVj = ""
             End If
 
             For Each drVJ In dtVJ.Rows
@@ -91,17 +91,17 @@ Module auswPrognose
                 Baustein.frmMain.lblnfo.Text = "Prüfe Prognose zum " & stichtag
                 Application.DoEvents()
                 Dim where As String = ""
-                If stamtDateName <> "" Then
+                If gueltigName <> "" Then
                     ' Dates match as text, so both years must store them in the same format to
                     ' pair up. If neither column exists, the filter stays empty and Select returns
                     ' every current row.
-                    where = stamtDateName & "='" & stichtag & "'"
+                    where = gueltigName & "='" & stichtag & "'"
                 End If
-                If folgejahrName <> "" Then
+                If stichtagName <> "" Then
                     If where <> "" Then
                         where = where & " OR "
                     End If
-                    where = where & folgejahrName & "='" & stichtag & "'"
+                    where = where & stichtagName & "='" & stichtag & "'"
                 End If
                 drAktArr = dtAkt.Select(where)
                 ' A date missing in the current year is listed with Akt 0, once per group flag
@@ -126,9 +126,9 @@ Module auswPrognose
                     End If
                 Else
                     ' Only the first current row with this date is compared.
-                    midVj = drVJ("id")
-                    midAkt = drAktArr(0)("id")
-                    ds = doVGLPrognose(ds, midVj, midAkt, connVj, connAkt, feldName)
+                    idVj = drVJ("id")
+                    idAkt = drAktArr(0)("id")
+                    ds = doVGLPrognose(ds, idVj, idAkt, connVj, connAkt, feldName)
                     ' Nothing means doVGLPrognose has already shown its error.
                     If ds Is Nothing Then
                         Return ds
@@ -179,7 +179,7 @@ Module auswPrognose
     ''' Reloads one row per year by id and appends a row for each group whose value changed, plus
     ''' one when abStichtag switched.
     ''' </summary>
-    Friend Function doVGLPrognose(ByVal ds As ds, ByVal midVj As Long, ByVal midAkt As Long,
+    Friend Function doVGLPrognose(ByVal ds As ds, ByVal idVj As Long, ByVal idAkt As Long,
                                   ByVal connVj As clsConn, ByVal connAkt As clsConn,
                                   ByVal feldVj As String) As ds
         Dim wertVj As Double
@@ -190,8 +190,8 @@ Module auswPrognose
 
         Try
             dtDS = ds.Tables("prognose")
-            dtVJ = New clsMultiDS("Select * from prognose where id=" & midVj, "prognose", connVj, False, Nothing, False).DataTable("prognose")
-            dtAkt = New clsMultiDS("Select * from prognose where id=" & midAkt, "prognose", connAkt, False, Nothing, False).DataTable("prognose")
+            dtVJ = New clsMultiDS("Select * from prognose where id=" & idVj, "prognose", connVj, False, Nothing, False).DataTable("prognose")
+            dtAkt = New clsMultiDS("Select * from prognose where id=" & idAkt, "prognose", connAkt, False, Nothing, False).DataTable("prognose")
 
 
             ' Throws if an id no longer exists, and the function then returns Nothing.

@@ -132,7 +132,7 @@ Module auswRGAllgemein
     ''' SQLBestand count, or all mandants when it is -1.
     ''' </summary>
     Private Function openAuswDBRG(ByVal conn As clsConn, ByVal mandant1 As String, ByVal isAkt As Boolean) As clsMultiDS
-        Dim dsMultiVJ As clsMultiDS
+        Dim mds As clsMultiDS
         Dim mid As Long
         Dim whereSqlBestand As String
         If mandant1 <> "" Then
@@ -155,13 +155,13 @@ Module auswRGAllgemein
                 Case "MandantName"
                     ' Without ORDER BY, top 1 leaves open which mandant is taken when several
                     ' match.
-                    dsMultiVJ = New clsMultiDS("select top 1 id from mandant where mandantname='" & Replace(mandant1, "'", "''") & "'" & whereSqlBestand, "mandant", conn, False, Nothing, True)
+                    mds = New clsMultiDS("select top 1 id from mandant where mandantname='" & Replace(mandant1, "'", "''") & "'" & whereSqlBestand, "mandant", conn, False, Nothing, True)
                 Case Else
-                    dsMultiVJ = New clsMultiDS("select top 1 id from mandant where mitglied='" & Replace(mandant1, "'", "''") & "'" & whereSqlBestand, "mandant", conn, False, Nothing, True)
+                    mds = New clsMultiDS("select top 1 id from mandant where mitglied='" & Replace(mandant1, "'", "''") & "'" & whereSqlBestand, "mandant", conn, False, Nothing, True)
             End Select
             ' Throws when no mandant matches, and the caller's Catch then returns Nothing.
-            mid = dsMultiVJ.DataTable("mandant").Rows(0)("id")
-            dsMultiVJ.Add("select persid ,ergbundesland from perserg where persid in (select id from person where mid=" & mid & " AND (Personengruppe='ehem. Aktive(r)' OR Personengruppe='Aktive(r)' ) AND Status = 'OK' )", "Perserg", False, Nothing, False)
+            mid = mds.DataTable("mandant").Rows(0)("id")
+            mds.Add("select persid ,ergbundesland from perserg where persid in (select id from person where mid=" & mid & " AND (Personengruppe='ehem. Aktive(r)' OR Personengruppe='Aktive(r)' ) AND Status = 'OK' )", "Perserg", False, Nothing, False)
         Else
             If isAkt = True Then
                 If dbVergleich.sqlBestandAKT > -1 Then
@@ -176,10 +176,10 @@ Module auswRGAllgemein
                     whereSqlBestand = ""
                 End If
             End If
-            dsMultiVJ = New clsMultiDS("select persid,ergbundesland from perserg where persid in (select id from person where (Personengruppe='ehem. Aktive(r)' OR Personengruppe='Aktive(r)' ) AND Status = 'OK'" & whereSqlBestand & ")", "Perserg", conn, False, Nothing, True)
+            mds = New clsMultiDS("select persid,ergbundesland from perserg where persid in (select id from person where (Personengruppe='ehem. Aktive(r)' OR Personengruppe='Aktive(r)' ) AND Status = 'OK'" & whereSqlBestand & ")", "Perserg", conn, False, Nothing, True)
         End If
 
-        Return dsMultiVJ
+        Return mds
 
     End Function
 
@@ -190,7 +190,7 @@ Module auswRGAllgemein
     Private Function getBesoldungsTabelle(ds As ds, dtPersErgVJ As DataTable, dtPersErgAkt As DataTable) As ds
         Dim colBLAKt As New Collection
         Dim colBLVJ As New Collection
-        Dim colBlAll As New Collection
+        Dim colBLBeide As New Collection
         Dim drArr() As DataRow
 
         ' Nulls are skipped. The value doubles as key, so each table is kept once.
@@ -211,21 +211,21 @@ Module auswRGAllgemein
 
         For i = 1 To colBLVJ.Count
             If colBLAKt.Contains(colBLVJ.Item(i)) Then
-                colBlAll.Add(colBLVJ.Item(i), colBLVJ.Item(i))
+                colBLBeide.Add(colBLVJ.Item(i), colBLVJ.Item(i))
 
             End If
         Next
 
         For i = 1 To colBLAKt.Count
-            If colBLVJ.Contains(colBLAKt.Item(i)) AndAlso colBlAll.Contains(colBLAKt.Item(i)) = False Then
-                colBlAll.Add(colBLAKt.Item(i), colBLAKt.Item(i))
+            If colBLVJ.Contains(colBLAKt.Item(i)) AndAlso colBLBeide.Contains(colBLAKt.Item(i)) = False Then
+                colBLBeide.Add(colBLAKt.Item(i), colBLAKt.Item(i))
             End If
         Next
 
         ' Tables found in both years are removed by key, leaving only the one-sided ones.
-        For i = 1 To colBlAll.Count
-            colBLVJ.Remove(colBlAll.Item(i))
-            colBLAKt.Remove(colBlAll.Item(i))
+        For i = 1 To colBLBeide.Count
+            colBLVJ.Remove(colBLBeide.Item(i))
+            colBLAKt.Remove(colBLBeide.Item(i))
         Next
 
         If colBLAKt.Count > 0 Or colBLVJ.Count > 0 Then

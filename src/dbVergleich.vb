@@ -30,7 +30,6 @@ Module dbVergleich
     'Stellt die Hauptsteuerung für den Vergleich dar
     Friend Function doAuswertungMandant(db1 As String, db2 As String, mandant1 As String, mandant2 As String, useBw As Boolean) As ds
         Dim erg As New ds
-        Dim x As System.Data.DataTable
         'Vjgespeichert> gibt an welche Version unter VJ gespeichert wird. aktgespreichert gibt an, welche Version unter akt gespeichert wird. Nur für den 
         'Export der Werte aus der Datenbank wichtig
         Dim vjgespeichert As Boolean
@@ -41,8 +40,8 @@ Module dbVergleich
         Dim privConnAkt As clsConn
         Dim privConnVj As clsConn
 
-        Dim vjbw As String
-        Dim aktbw As String
+        Dim vorlage1 As String
+        Dim vorlage2 As String
         Dim sakt As String
         Dim svj As String
 
@@ -69,23 +68,23 @@ Module dbVergleich
                     ' is done for stock 2 below.
                     norrerio5Conn = privConn1
                     stichtagAkt = getStichtag(privConn1)
-                    vjbw = getSysPar("aktVorlage60", "")
+                    vorlage1 = getSysPar("aktVorlage60", "")
                     ' aktgespeichert is true only when aktVorlage60 is set. When it falls back to
                     ' aktVorlage it is false.
                     aktgespeichert = True
-                    If vjbw = "" Then
+                    If vorlage1 = "" Then
                         aktgespeichert = False
-                        vjbw = getSysPar("aktVorlage", "")
+                        vorlage1 = getSysPar("aktVorlage", "")
                     End If
 
 
                     norrerio5Conn = privConn2
                     stichtagVJ = getStichtag(privConn2)
-                    aktbw = getSysPar("aktVorlage60", "")
+                    vorlage2 = getSysPar("aktVorlage60", "")
                     vjgespeichert = True
-                    If aktbw = "" Then
+                    If vorlage2 = "" Then
                         vjgespeichert = False
-                        aktbw = getSysPar("aktVorlage", "")
+                        vorlage2 = getSysPar("aktVorlage", "")
                     End If
 
                     ' The stock with the later reference date always becomes "akt" and the other
@@ -95,8 +94,8 @@ Module dbVergleich
                         vgl.AppendLine(("Auswertung zum " & stichtagAkt))
                         privConnVj = privConn2
                         privConnAkt = privConn1
-                        sakt = vjbw
-                        svj = aktbw
+                        sakt = vorlage1
+                        svj = vorlage2
                         sqlBestandVJ = sqlBestand2
                         sqlBestandAKT = sqlBestand1
 
@@ -109,7 +108,7 @@ Module dbVergleich
 
                         ' A template named in this list forces present values for that side; any
                         ' other template follows the useBw argument.
-                        Select Case vjbw
+                        Select Case vorlage1
                             Case "BilMoG", "PUC", "HGB Anwartschaftsbarwertverfahren (PUC)", "IFRS (IAS 19) Anwartschaftsbarwertverfahren"
 
                                 useBWAkt = True
@@ -117,7 +116,7 @@ Module dbVergleich
                                 useBWAkt = useBw
                         End Select
 
-                        Select Case aktbw
+                        Select Case vorlage2
                             Case "BilMoG", "PUC", "HGB Anwartschaftsbarwertverfahren (PUC)", "IFRS (IAS 19) Anwartschaftsbarwertverfahren"
                                 useBWVJ = True
                             Case Else
@@ -140,19 +139,19 @@ Module dbVergleich
 
                         sqlBestandVJ = sqlBestand1
                         sqlBestandAKT = sqlBestand2
-                        sakt = aktbw
-                        svj = vjbw
+                        sakt = vorlage2
+                        svj = vorlage1
                         erg = auswSyspar.setSysparDS(erg, "Bestand1", db1)
                         erg = auswSyspar.setSysparDS(erg, "Bestand2", db2)
                         mdvj = mandant1
                         mdakt = mandant2
 
-                        If aktbw = "BilMoG" OrElse aktbw = "PUC" OrElse aktbw = "HGB Anwartschaftsbarwertverfahren (PUC)" OrElse aktbw = "IFRS (IAS 19) Anwartschaftsbarwertverfahren" Then
+                        If vorlage2 = "BilMoG" OrElse vorlage2 = "PUC" OrElse vorlage2 = "HGB Anwartschaftsbarwertverfahren (PUC)" OrElse vorlage2 = "IFRS (IAS 19) Anwartschaftsbarwertverfahren" Then
                             useBWAkt = True
                         Else
                             useBWAkt = useBw
                         End If
-                        If vjbw = "BilMoG" OrElse vjbw = "PUC" OrElse vjbw = "HGB Anwartschaftsbarwertverfahren (PUC)" OrElse vjbw = "IFRS (IAS 19) Anwartschaftsbarwertverfahren" Then
+                        If vorlage1 = "BilMoG" OrElse vorlage1 = "PUC" OrElse vorlage1 = "HGB Anwartschaftsbarwertverfahren (PUC)" OrElse vorlage1 = "IFRS (IAS 19) Anwartschaftsbarwertverfahren" Then
                             useBWVJ = True
                         Else
                             useBWVJ = useBw
@@ -277,7 +276,6 @@ Module dbVergleich
                     erg = auswSyspar.setSysparDS(erg, "Vj", CStr(stichtagVJ))
                     erg = auswSyspar.setSysparDS(erg, "useBWAkt", CStr(useBWAkt))
                     erg = auswSyspar.setSysparDS(erg, "useBWVj", CStr(useBWVJ))
-                    x = erg.Tables("Person")
                     Return erg
                 End If
             End If
@@ -341,9 +339,8 @@ Module dbVergleich
             Dim mid As Long
 
             'Mandanten bearbeiten
-            Dim gefilterteKol As String = displayMember
             ' displayMember decides whether the client is matched by MandantName or by mitglied.
-            Select Case gefilterteKol
+            Select Case displayMember
                 Case "MandantName"
                     md = New clsMultiDS("select top 1 id,MandantName from mandant where mandantname='" & mandant1 & "'" & s, "mandant", conn)
 
@@ -554,11 +551,10 @@ Module dbVergleich
     ''' Fills BWVerlauf with per-date totals from persTW. The VJ values create the rows, and the akt
     ''' values are then written onto the row with the same Stichtag.
     ''' </summary>
-    Friend Function doAuswBesonderheiten(connVJ As clsConn, connAkt As clsConn, mandantVj As String, mandantAkt As String, ds As ds, vj As Date, akt As Date) As ds
+    Friend Function doAuswBWVerlaufMandantname(connVJ As clsConn, connAkt As clsConn, mandantVj As String, mandantAkt As String, ds As ds, vj As Date, akt As Date) As ds
         Dim rp As DataTable = ds.Tables("BWVerlauf")
         Dim rpV As DataView = rp.DefaultView
 
-        Dim k As Integer = 0
 
         Dim sql As String
         Dim i As Integer = 0
