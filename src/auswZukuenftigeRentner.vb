@@ -295,7 +295,7 @@ exitloopAkt2:
 
     End Function
 
-    Friend Function getRenteAbmitAnhebung(renteAbPerson As String, mid As String, gebDat As Date, buf_sd_dv As String, buf_zulage As String, _
+    Friend Function getRenteAbmitAnhebung(renteAbPerson As String, mid As String, gebDat As Date, buf_personengruppe As String, buf_zulage As String, _
                        buf_eintritt As String, laufBahn As String, _
                         buf_ktab() As Double, buf_kuerzErrechnen As Boolean, buf_kuerzungsfaktor As Integer, isBeamtenVersorgung As Boolean, _
                         stichtag As Date, renteAbRG As String, renteAbFWB As String, bundesland As Bundesland, rente45DJ As Boolean, renteAbMandant As String) As Integer
@@ -307,25 +307,25 @@ exitloopAkt2:
         End If
 
         If buf_zulage.StartsWith("Feuer") And isBeamtenVersorgung Then
-            Return getRente45Dienstjahre(buf_eintritt, gebDat, getRenteAbFeuerwehr(renteAbPerson, laufBahn, gebDat, renteAbFWB, bundesland), buf_kuerzErrechnen, buf_kuerzungsfaktor, buf_ktab, buf_sd_dv, buf_zulage, isBeamtenVersorgung, bundesland, rente45DJ)
+            Return getRente45Dienstjahre(buf_eintritt, gebDat, getRenteAbFeuerwehr(renteAbPerson, laufBahn, gebDat, renteAbFWB, bundesland), buf_kuerzErrechnen, buf_kuerzungsfaktor, buf_ktab, buf_personengruppe, buf_zulage, isBeamtenVersorgung, bundesland, rente45DJ)
         ElseIf IsNumeric(mid) AndAlso IsNumeric(renteAbMandant) AndAlso renteAbMandant > 20 Then
-            Return getRente45Dienstjahre(buf_eintritt, gebDat, renteAbMandant, buf_kuerzErrechnen, buf_kuerzungsfaktor, buf_ktab, buf_sd_dv, buf_zulage, isBeamtenVersorgung, bundesland, rente45DJ)
+            Return getRente45Dienstjahre(buf_eintritt, gebDat, renteAbMandant, buf_kuerzErrechnen, buf_kuerzungsfaktor, buf_ktab, buf_personengruppe, buf_zulage, isBeamtenVersorgung, bundesland, rente45DJ)
         End If
 
-        Dim rP As Integer 'Rentenalter Person
+        Dim gebJahr As Integer 'Geburtsjahr Person
         Dim rentenEintr As Integer 'Rentenalter aufgrund Faktendatum oder Kalenderjahr
 
         ' "G" in the general rules or for the person selects the age by birth date. Any other
         ' value is returned as the age and must convert to Integer.
         If renteAbRG.ToUpper = "G" Or renteAbPerson.ToUpper = "G" Then
             If Not IsDate(gebDat) Then Return 0
-            rP = gebDat.Year 'Qualifiziertes Geburtsdatum
+            gebJahr = gebDat.Year 'Qualifiziertes Geburtsdatum
             If bundesland Is Nothing Then
                 ' Without a state object: born before 1953 gives 65, 1953 to 1961 gives 66, and
                 ' from 1962 gives 67.
-                If rP < 1953 Then
+                If gebJahr < 1953 Then
                     rentenEintr = 65
-                ElseIf rP < 1962 Then
+                ElseIf gebJahr < 1962 Then
                     rentenEintr = 66
                 Else
                     rentenEintr = 67
@@ -334,7 +334,7 @@ exitloopAkt2:
                 rentenEintr = bundesland.getRentenEintrittsDatumGerundet(gebDat)
             End If
 
-            rentenEintr = getRente45Dienstjahre(buf_eintritt, gebDat, rentenEintr, buf_kuerzErrechnen, buf_kuerzungsfaktor, buf_ktab, buf_sd_dv, buf_zulage, isBeamtenVersorgung, bundesland, rente45DJ)
+            rentenEintr = getRente45Dienstjahre(buf_eintritt, gebDat, rentenEintr, buf_kuerzErrechnen, buf_kuerzungsfaktor, buf_ktab, buf_personengruppe, buf_zulage, isBeamtenVersorgung, bundesland, rente45DJ)
         Else
             Return renteAbRG
         End If
@@ -343,12 +343,12 @@ exitloopAkt2:
 
     Friend Function getRente45Dienstjahre(eintrittDat As String, gebDat As String, regelAltersgrenze As Integer, _
                         buf_kuerzErrechnen As Boolean, buf_kuerzungsfaktor As Integer, buf_ktab() As Double, _
-                        buf_sd_dv As String, buf_zulage As String, isBeamtenVersorgung As Boolean, bundesland As Bundesland, rente45DJ As Boolean) As Integer
+                        buf_personengruppe As String, buf_zulage As String, isBeamtenVersorgung As Boolean, bundesland As Bundesland, rente45DJ As Boolean) As Integer
         Dim ret As Integer = regelAltersgrenze
 
         ' Callers pass the person group here, not the pension type. Only active and former active
         ' persons can get the earlier age.
-        If (buf_sd_dv <> GRUPPE_AKTIVE) And (buf_sd_dv <> GRUPPE_EHEM_AKTIVE) Then Return ret
+        If (buf_personengruppe <> GRUPPE_AKTIVE) And (buf_personengruppe <> GRUPPE_EHEM_AKTIVE) Then Return ret
 
         ' Without a state object (the blank entry) there are no minimum service years or ages,
         ' so the regular age stands.
