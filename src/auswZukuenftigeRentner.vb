@@ -257,8 +257,7 @@ exitloopAkt2:
                 ' Only whole years are added, so fractional ages are lost. Example: born
                 ' 10.05.1960 at age 66 gives 10.05.2026, which is counted for the date 31.12.2026.
                 Dim eintrMitAnhebung As Date = gebDat.AddYears(yearsToAdd)
-                Dim comp As Integer = eintrMitAnhebung.CompareTo(stichtagRente)
-                If comp <= 0 Then
+                If eintrMitAnhebung.CompareTo(stichtagRente) <= 0 Then
                     retVal.Add(drPerson.Item("ID"))
                 End If
             End If
