@@ -4,7 +4,7 @@ Module auswWertAnalyse
                                ByVal ds As ds, ByVal vj As Date, ByVal akt As Date, ByVal useBW As Boolean) As ds
 
         Dim mDS As clsMultiDS
-        Dim mDS_ As clsMultiDS
+        Dim mDSAkt As clsMultiDS
         Dim dvPersonAkt, dvPersTWVj, dvPersTWAkt As DataView
         Dim sql As String
         Dim dr, drT As DataRow
@@ -19,16 +19,16 @@ Module auswWertAnalyse
 
         dvPersTWVj = mDS.DataTable("PersTW").DefaultView
 
-        mDS_ = New clsMultiDS("SELECT ID, PersNr, Name, GebDat, Versorgungsart, Personengruppe FROM Person", "Person", connAkt, False, Nothing, False)
-        dvPersonAkt = mDS_.DataTable("Person").DefaultView
+        mDSAkt = New clsMultiDS("SELECT ID, PersNr, Name, GebDat, Versorgungsart, Personengruppe FROM Person", "Person", connAkt, False, Nothing, False)
+        dvPersonAkt = mDSAkt.DataTable("Person").DefaultView
 
         '-- Personen
         sql = "SELECT PersId, Stichtag, twg, bwg" _
             & " FROM PersTW" _
             & " ORDER BY Stichtag"
-        mDS_.Add(sql, "PersTW", False, Nothing, False)
+        mDSAkt.Add(sql, "PersTW", False, Nothing, False)
 
-        dvPersTWAkt = mDS_.DataTable("PersTW").DefaultView
+        dvPersTWAkt = mDSAkt.DataTable("PersTW").DefaultView
 
         ' Only persons in the prior-year database are listed; current-year values are looked up by
         ' the same ID.
