@@ -18,21 +18,21 @@ Module gespErgAnz
     Friend Function copyMdsToDs(ByVal mds As clsMultiDS) As ds
         Dim ds As New ds
         ' Loops over the tables of the empty ds schema. Tables the file does not provide are
-        ' skipped in saveTable.
+        ' skipped in copyTable.
         For Each tb As DataTable In ds.Tables
-            saveTable(tb.TableName, ds, mds)
+            copyTable(tb.TableName, ds, mds)
         Next
         copyMdsToDs = ds
     End Function
 
-    Private Sub saveTable(ByVal tableName As String, ByVal ds As ds, ByVal mds As clsMultiDS)
-        Dim dstb = mds.get_DataTable(tableName)
+    Private Sub copyTable(ByVal tableName As String, ByVal ds As ds, ByVal mds As clsMultiDS)
+        Dim mdsTb = mds.get_DataTable(tableName)
         Dim tb As DataTable = ds.Tables(tableName)
-        If dstb Is Nothing Then Return
+        If mdsTb Is Nothing Then Return
 
-        For Each row As DataRow In dstb.Rows
+        For Each row As DataRow In mdsTb.Rows
             Dim irow As DataRow = tb.NewRow
-            For Each col As DataColumn In dstb.Columns
+            For Each col As DataColumn In mdsTb.Columns
                 ' The id column is left out so the target row keeps its own key. Values are
                 ' matched by column caption.
                 If col.Caption.ToLower <> "id" Then irow(col.Caption) = row(col.Caption)
