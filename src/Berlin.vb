@@ -175,7 +175,6 @@ Public Class Berlin
     ''' Returns 65 for every birth date, so the birth year has no effect here.
     ''' </summary>
     Public Function getRentenEintrittsDatumGerundet(ByVal gebDat As Date) As Integer Implements Bundesland.getRentenEintrittsDatumGerundet
-        Dim gJ As Integer = gebDat.Year
         Return 65
     End Function
 

@@ -14,7 +14,6 @@ Module auswBarwertverlauf
             Dim tabVj As DataTable
             Dim sql As String
             Dim view As DataView = tab.DefaultView
-            Dim dcnt As Integer = 0
             Dim cnt As Integer = 0
             Dim vgldat As Date
             ' Only valuation dates on or after the later of the two dates are kept.
