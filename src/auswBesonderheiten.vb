@@ -101,7 +101,7 @@ Module auswBesonderheiten
         Dim dvpdAkt As DataView = mdsAkt.DataTable("PersDyn").DefaultView
 
         Dim dvpdVJ As DataView = mdsVJ.DataTable("PersDyn").DefaultView
-        Dim drpdAkt As DataRow
+        Dim drpAkt As DataRow
         Dim drpVJ As DataRow
         Dim perskey As String
         ' Only prior-year persons with a current-year row sharing the same PersNr reach the checks
@@ -113,13 +113,13 @@ Module auswBesonderheiten
 
             'wurde die Person selbigen gefunden?
             If dvpAkt.Count = 0 Then Continue For
-            ' If no current row shares the Mitglied value, drpdAkt stays Nothing. fruehrentner and
+            ' If no current row shares the Mitglied value, drpAkt stays Nothing. fruehrentner and
             ' invalide then end in an Ausnahme row.
-            drpdAkt = Nothing
+            drpAkt = Nothing
             Dim drwAkt As DataRowView
 
             For Each drwAkt In dvpAkt
-                If drwAkt("Mitglied") = perskey Then drpdAkt = drwAkt.Row
+                If drwAkt("Mitglied") = perskey Then drpAkt = drwAkt.Row
             Next
 
             Dim valAkt As Single
@@ -127,27 +127,27 @@ Module auswBesonderheiten
 
             ' The current value comes from the row that matched on Mitglied, or from the first
             ' PersNr match when none did.
-            valAkt = getVal(mdsAkt, If(drpdAkt, dvpAkt(0).Row).Item("id"))
+            valAkt = getVal(mdsAkt, If(drpAkt, dvpAkt(0).Row).Item("id"))
             valVJ = getVal(mdsVJ, drpVJ("id"))
 
             'Früh-Rentnerin / Früh-Rentner (eher Prüfung auf Stimmigkeit)
-            ds = fruehrentner(drpdAkt, drpVJ, valAkt, valVJ, ds)
+            ds = fruehrentner(drpAkt, drpVJ, valAkt, valVJ, ds)
 
             'Person ist Invalide geworden
-            ds = invalide(drpdAkt, drpVJ, valAkt, valVJ, ds)
+            ds = invalide(drpAkt, drpVJ, valAkt, valVJ, ds)
 
             'Ausreißer
-            ds = aussergewoehnlicheVeraenderung(drpdAkt, drpVJ, valAkt, valVJ, ds)
+            ds = aussergewoehnlicheVeraenderung(drpAkt, drpVJ, valAkt, valVJ, ds)
 
             'PersDyn herausfinden
-            dvpdAkt.RowFilter = "PersId=" & If(drpdAkt, dvpAkt(0).Row).Item("id")
+            dvpdAkt.RowFilter = "PersId=" & If(drpAkt, dvpAkt(0).Row).Item("id")
             dvpdVJ.RowFilter = "PersId=" & drpVJ("id")
 
             ' The component comparison needs a PersDyn row in both years. Without one, the person
             ' is skipped for that check only.
             If dvpdAkt.Count = 0 Or dvpdVJ.Count = 0 Then Continue For
 
-            ds = aussergewoehnlicheAnwartschaft(drpdAkt, dvpdAkt(0).Row, dvpdVJ(0).Row, valAkt, valVJ, ds)
+            ds = aussergewoehnlicheAnwartschaft(drpAkt, dvpdAkt(0).Row, dvpdVJ(0).Row, valAkt, valVJ, ds)
 
         Next
 
