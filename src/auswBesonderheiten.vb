@@ -215,11 +215,11 @@ Module auswBesonderheiten
             If pgVJ = "Aktive(r)" And (pgAkt = "Rentner(in)" Or pgAkt = "Versorgungsempfänger") Then
 
                 'Überprüfen, ob fruehrentner
-                Dim allesklar As Date = geburtsdatum.AddYears(renteAb)
+                Dim rentenbeginn As Date = geburtsdatum.AddYears(renteAb)
 
                 ' For example, with RenteAb 67 the regular start is the 67th birthday. A switch is
                 ' flagged if that birthday still lies after rgBerechnungsStichTag.
-                If allesklar > dbVergleich.rgBerechnungsStichTag Then
+                If rentenbeginn > dbVergleich.rgBerechnungsStichTag Then
                     Dim myRow As ds.BesonderheitenRow = ds.Besonderheiten.NewRow
                     myRow.persname = name
                     myRow.persnr = persnr
@@ -263,7 +263,7 @@ Module auswBesonderheiten
 
                 'diese Person hat sich von aktiv-> Invalide gewandelt
 
-                Dim allesklar As Date = geburtsdatum.AddYears(renteAb)
+                Dim rentenbeginn As Date = geburtsdatum.AddYears(renteAb)
 
                 Dim myRow As ds.BesonderheitenRow = ds.Besonderheiten.NewRow
                 myRow.persname = name
