@@ -491,8 +491,6 @@ Module auswBesonderheiten
 
         Try
 
-            Dim persNr As String = "" & besRow("PersNr")
-
             ' Null values become 0 through the "0" prefix, as with RenteAb.
             Dim valVJ As Single = 0 & persDynRowVJ(column)
             Dim valAkt As Single = 0 & persDynRowAkt(column)
