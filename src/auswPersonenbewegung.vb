@@ -131,7 +131,7 @@ Module auswPersonenbewegung
         Dim tbBwVJ As Long
         Dim tbBwAkt As Long
         Dim dtBewegung As DataTable
-        Dim dtZustaendigkeitCodes As DataTable
+        Dim dtPersVerbrauch As DataTable
         Dim vj As Integer
         Dim zinsAk As Single
         Dim zinsVj As Single
@@ -140,7 +140,7 @@ Module auswPersonenbewegung
         dtBewegung = ds.Tables("BestandsBewegung")
 
 
-        dtZustaendigkeitCodes = ds.Tables("Personverbrauch")
+        dtPersVerbrauch = ds.Tables("Personverbrauch")
         Dim sp() As String
 
         Dim klausel As String
@@ -248,7 +248,7 @@ Module auswPersonenbewegung
                         persInfo = New person
                         persInfo.drPerson = drPersonVj
                         If vglWerteVerbrauch Then
-                            drPersVerbrauch = dtZustaendigkeitCodes.NewRow
+                            drPersVerbrauch = dtPersVerbrauch.NewRow
                             drPersVerbrauch("name") = drPersonVj("name") & ""
                             drPersVerbrauch("persNr") = drPersonVj("persnr") & ""
                             drPersVerbrauch("geschl") = drPersonVj("geschlecht") & ""
@@ -256,7 +256,7 @@ Module auswPersonenbewegung
                             ' The current-year pass finds this row again by Persnr and Mitglied.
                             drPersVerbrauch("Personengruppe") = persGruppe
                             drPersVerbrauch("Mitglied") = drPersonVj("Mitglied")
-                            dtZustaendigkeitCodes.Rows.Add(drPersVerbrauch)
+                            dtPersVerbrauch.Rows.Add(drPersVerbrauch)
                         End If
 
                     End If
@@ -349,7 +349,7 @@ Module auswPersonenbewegung
                         persInfo = New person
                         persInfo.drPerson = drPersonAkt
                         If vglWerteVerbrauch Then
-                            dsDV = dtZustaendigkeitCodes.DefaultView
+                            dsDV = dtPersVerbrauch.DefaultView
                             ' Single quotes are doubled so that a personnel number containing one
                             ' still forms a valid RowFilter literal.
                             dsDV.RowFilter = "Persnr='" & CStr(drPersonAkt("persnr") & "").Replace("'", "''") & "' AND Mitglied='" & CStr(drPersonAkt("Mitglied") & "").Replace("'", "''") & "'"
@@ -359,7 +359,7 @@ Module auswPersonenbewegung
                                 ' that same row. Persons new this year get a fresh row with the
                                 ' prior-year values set to 0.
                                 If dsDV.Count = 0 Then
-                                    drPersVerbrauch = dtZustaendigkeitCodes.NewRow
+                                    drPersVerbrauch = dtPersVerbrauch.NewRow
                                     drPersVerbrauch("name") = drPersonAkt("name") & ""
                                     drPersVerbrauch("persNr") = drPersonAkt("persnr") & ""
                                     drPersVerbrauch("geschl") = drPersonAkt("geschlecht") & ""
@@ -367,7 +367,7 @@ Module auswPersonenbewegung
                                     drPersVerbrauch("vj") = 0
                                     drPersVerbrauch("vjKP") = 0
                                     drPersVerbrauch("Personengruppe") = drPersonAkt("personengruppe")
-                                    dtZustaendigkeitCodes.Rows.Add(drPersVerbrauch)
+                                    dtPersVerbrauch.Rows.Add(drPersVerbrauch)
                                 Else
                                     drPersVerbrauch = dsDV(0).Row
                                 End If
@@ -543,8 +543,8 @@ Module auswPersonenbewegung
             ' rounded interest share.
             If vglVerdichtet Then
 
-                dtZustaendigkeitCodes = ds.Tables("Person")
-                drPerson = dtZustaendigkeitCodes.NewRow
+                dtPersVerbrauch = ds.Tables("Person")
+                drPerson = dtPersVerbrauch.NewRow
                 drPerson("personengruppe") = persGruppe
                 drPerson("anzVJ") = anzVj
                 drPerson("anzAkt") = anzAkt
@@ -553,7 +553,7 @@ Module auswPersonenbewegung
                 drPerson("RkStVJ") = tbBwVJ
                 drPerson("RkStAkt") = tbBwAkt
                 drPerson("zinsAnteil") = zinsAnteil
-                dtZustaendigkeitCodes.Rows.Add(drPerson)
+                dtPersVerbrauch.Rows.Add(drPerson)
 
 
             End If
