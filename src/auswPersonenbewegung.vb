@@ -157,7 +157,7 @@ Module auswPersonenbewegung
             Dim dtPersonenAkt As DataTable
             Dim dtPersonErgAkt As DataTable
             Dim dsDV As DataView
-            Dim dvRfOChart As DataView
+            Dim dvPersDynAkt As DataView
             Dim dvMandantAkt, dvMandantVj As DataView
             Dim multidsHelper As clsMultiDS
 
@@ -166,7 +166,7 @@ Module auswPersonenbewegung
             dtPersonErgAkt = multidsHelper.DataTable("Perserg")
 
 
-            dvRfOChart = multidsHelper.DataTable("Persdyn").DefaultView
+            dvPersDynAkt = multidsHelper.DataTable("Persdyn").DefaultView
             dvMandantAkt = multidsHelper.DataTable("Mandant").DefaultView
             multidsHelper = openAuswDB(persGruppe, connVJ, mandantVj, False, False)
             Dim dtPersonVJ As DataTable = multidsHelper.DataTable("Person")
@@ -410,11 +410,11 @@ Module auswPersonenbewegung
                     ' Splits the interest out of the current value using the rate. Example: value
                     ' 10,600 at 6 gives 10,600 − 10,600 / 1.06 = 600.
                     zinsAk = zinsAk - zinsAk / (1 + zinsVj)
-                    dvRfOChart.RowFilter = "persid=" & drPersonAkt("persid")
+                    dvPersDynAkt.RowFilter = "persid=" & drPersonAkt("persid")
                     Dim drRfO As DataRow
                     Dim bwRfO As Single
-                    If dvRfOChart.Count > 0 Then
-                        drRfO = dvRfOChart(0).Row
+                    If dvPersDynAkt.Count > 0 Then
+                        drRfO = dvPersDynAkt(0).Row
                         Select Case persGruppe
                             Case "Rentner(in)", "Versorgungsempfänger"
                                 ' Rate value times payments per year, taken from the first Persdyn
