@@ -156,7 +156,7 @@ Module auswPersonenbewegung
         Try
             Dim dtPersonenAkt As DataTable
             Dim dtPersonErgAkt As DataTable
-            Dim dsDV As DataView
+            Dim dvPersVerbrauch As DataView
             Dim dvPersDynAkt As DataView
             Dim dvMandantAkt, dvMandantVj As DataView
             Dim multidsHelper As clsMultiDS
@@ -349,16 +349,16 @@ Module auswPersonenbewegung
                         persInfo = New person
                         persInfo.drPerson = drPersonAkt
                         If vglWerteVerbrauch Then
-                            dsDV = dtPersVerbrauch.DefaultView
+                            dvPersVerbrauch = dtPersVerbrauch.DefaultView
                             ' Single quotes are doubled so that a personnel number containing one
                             ' still forms a valid RowFilter literal.
-                            dsDV.RowFilter = "Persnr='" & CStr(drPersonAkt("persnr") & "").Replace("'", "''") & "' AND Mitglied='" & CStr(drPersonAkt("Mitglied") & "").Replace("'", "''") & "'"
+                            dvPersVerbrauch.RowFilter = "Persnr='" & CStr(drPersonAkt("persnr") & "").Replace("'", "''") & "' AND Mitglied='" & CStr(drPersonAkt("Mitglied") & "").Replace("'", "''") & "'"
                             If vglWerteVerbrauch Then
                                 ' A match means the person already has a value-consumption row
                                 ' from the prior year, and the current values are written onto
                                 ' that same row. Persons new this year get a fresh row with the
                                 ' prior-year values set to 0.
-                                If dsDV.Count = 0 Then
+                                If dvPersVerbrauch.Count = 0 Then
                                     drPersVerbrauch = dtPersVerbrauch.NewRow
                                     drPersVerbrauch("name") = drPersonAkt("name") & ""
                                     drPersVerbrauch("persNr") = drPersonAkt("persnr") & ""
@@ -369,7 +369,7 @@ Module auswPersonenbewegung
                                     drPersVerbrauch("Personengruppe") = drPersonAkt("personengruppe")
                                     dtPersVerbrauch.Rows.Add(drPersVerbrauch)
                                 Else
-                                    drPersVerbrauch = dsDV(0).Row
+                                    drPersVerbrauch = dvPersVerbrauch(0).Row
                                 End If
                             End If
                         End If
