@@ -143,7 +143,7 @@ Module auswPersonenbewegung
         dtPersVerbrauch = ds.Tables("Personverbrauch")
         Dim sp() As String
 
-        Dim klausel As String
+        Dim persKey As String
         Dim persNr As String
         Dim anzVj As Integer
         Dim anzAkt As Integer
@@ -201,11 +201,11 @@ Module auswPersonenbewegung
                     ' Person key: birth date, personnel number and group, joined by Chr(23). A
                     ' person only matches across years if all three parts are equal. The splits
                     ' further down take persnr as the second part.
-                    klausel = drPersonVj("gebdat").ToString.Replace(".", "X") & Chr(23) & drPersonVj("Persnr") & Chr(23) & drPersonVj("personengruppe")
+                    persKey = drPersonVj("gebdat").ToString.Replace(".", "X") & Chr(23) & drPersonVj("Persnr") & Chr(23) & drPersonVj("personengruppe")
                     ' A key seen again in the same year is reported as "Doppelt". Only the first
                     ' occurrence goes into pers, idVJ and the person collections used for the
                     ' later comparison.
-                    If pers.Contains(klausel) Then
+                    If pers.Contains(persKey) Then
                         If Not vglBewegungJePerson Then Exit Try
                         drPerson = dtBewegung.NewRow
                         dtBewegung.Rows.Add(drPerson)
@@ -241,10 +241,10 @@ Module auswPersonenbewegung
                         End If
                         Exit Try
                     Else
-                        pers.Add(klausel, klausel)
+                        pers.Add(persKey, persKey)
                         ' idVJ keeps the row id per key so departures can be looked up again in
                         ' the last pass.
-                        idVJ.Add(drPersonVj("id"), klausel)
+                        idVJ.Add(drPersonVj("id"), persKey)
                         persInfo = New person
                         persInfo.drPerson = drPersonVj
                         If vglWerteVerbrauch Then
@@ -294,7 +294,7 @@ Module auswPersonenbewegung
 
 
                 ' Duplicates leave persInfo as Nothing, so each key is stored once.
-                If Not persInfo Is Nothing Then colInfoVJTmpCol.Add(persInfo, klausel)
+                If Not persInfo Is Nothing Then colInfoVJTmpCol.Add(persInfo, persKey)
             Next
 
             For ak = 0 To dtPersonenAkt.Rows.Count - 1
@@ -306,9 +306,9 @@ Module auswPersonenbewegung
                 zinsAk = 0 'Zinsanteil Bestandsumbuchung
                 Try
                     drPersonAkt = dtPersonenAkt.Rows(ak)
-                    klausel = drPersonAkt("gebdat").ToString.Replace(".", "X") & Chr(23) & drPersonAkt("Persnr") & Chr(23) & drPersonAkt("personengruppe")
+                    persKey = drPersonAkt("gebdat").ToString.Replace(".", "X") & Chr(23) & drPersonAkt("Persnr") & Chr(23) & drPersonAkt("personengruppe")
 
-                    If colInfoAkt.Contains(klausel) Then
+                    If colInfoAkt.Contains(persKey) Then
                         If Not vglBewegungJePerson Then Exit Try
                         drPerson = dtBewegung.NewRow
                         dtBewegung.Rows.Add(drPerson)
@@ -344,8 +344,8 @@ Module auswPersonenbewegung
                         End If
                         Exit Try
                     Else
-                        colInfoAkt.Add(klausel, klausel)
-                        idAkt.Add(drPersonAkt("id"), klausel)
+                        colInfoAkt.Add(persKey, persKey)
+                        idAkt.Add(drPersonAkt("id"), persKey)
                         persInfo = New person
                         persInfo.drPerson = drPersonAkt
                         If vglWerteVerbrauch Then
@@ -444,7 +444,7 @@ Module auswPersonenbewegung
 
 
                 If Not persInfo Is Nothing Then
-                    colInfoAkTmpCol.Add(persInfo, klausel)
+                    colInfoAkTmpCol.Add(persInfo, persKey)
                 End If
             Next
             'Bewegungen
