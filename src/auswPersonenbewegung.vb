@@ -581,13 +581,13 @@ Module auswPersonenbewegung
         Dim aenderung As Boolean = False
         Dim drPersonVj, drPersonAkt As DataRow
         Dim colPersonCaptionAkt As Collection
-        Dim persNr, name0, name1, persNr1, PersGruppe As String
+        Dim persNrVj, nameVj, nameAkt, persNrAkt, PersGruppe As String
         drPersonVj = personVj.drPerson
         drPersonAkt = personAkt.drPerson
-        name0 = drPersonVj("name") & ""
-        persNr = drPersonVj("persnr") & ""
-        name1 = drPersonAkt("name") & ""
-        persNr1 = drPersonAkt("persnr") & ""
+        nameVj = drPersonVj("name") & ""
+        persNrVj = drPersonVj("persnr") & ""
+        nameAkt = drPersonAkt("name") & ""
+        persNrAkt = drPersonAkt("persnr") & ""
         PersGruppe = drPersonAkt("personengruppe") & ""
         Dim versArt As String = drPersonAkt("Versorgungsart") & ""
         ' colRenHblCaption is created empty. For every group other than active and former active,
@@ -612,8 +612,8 @@ Module auswPersonenbewegung
                     If drPersonVj(c.Caption) & "" <> drPersonAkt(c.Caption) & "" Then
 
                         drPersonDatenNew = dtPersonendaten.NewRow
-                        drPersonDatenNew("persnr") = persNr1
-                        drPersonDatenNew("name") = name1
+                        drPersonDatenNew("persnr") = persNrAkt
+                        drPersonDatenNew("name") = nameAkt
                         drPersonDatenNew("parameter") = colPersonCaptionAkt(c.Caption)
                         drPersonDatenNew("vj") = drPersonVj(c.Caption) & ""
                         drPersonDatenNew("akt") = drPersonAkt(c.Caption) & ""
@@ -697,8 +697,8 @@ Module auswPersonenbewegung
 
                     End If
                     drPersonDatenNew = dtPersonendaten.NewRow
-                    drPersonDatenNew("persnr") = persNr1
-                    drPersonDatenNew("name") = name1
+                    drPersonDatenNew("persnr") = persNrAkt
+                    drPersonDatenNew("name") = nameAkt
                     ' For Beamtenversorgung, the Unverfallbar field is labelled with the
                     ' ErgUnverfallbarBeamt caption. Collection keys ignore case, like this
                     ' comparison.
