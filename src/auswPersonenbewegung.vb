@@ -114,12 +114,12 @@ Module auswPersonenbewegung
     ''' Person when those comparisons are switched on. The totals start at 0 on each call.
     ''' </summary>
     Private Function auswPersBewPG(ByVal connVJ As clsConn, ByVal connAkt As clsConn, ByVal mandantVj As String, ByVal mandantAkt As String, ByVal persGruppe As String, ByVal textPG As String, ByVal ds As DS) As DS
-        Dim pers As Collection
+        Dim keysVJ As Collection
         Dim colInfoVJTmpCol As New Collection
         Dim persInfo As person
         Dim idVJ As Collection
         Dim colInfoAkTmpCol As New Collection
-        Dim colInfoAkt As Collection
+        Dim keysAkt As Collection
         Dim idAkt As Collection
 
         Dim drPersonVj As DataRow = Nothing
@@ -184,8 +184,8 @@ Module auswPersonenbewegung
             Application.DoEvents()
             zinsAnteil = 0
 
-            pers = New Collection
-            colInfoAkt = New Collection
+            keysVJ = New Collection
+            keysAkt = New Collection
             idVJ = New Collection
             idAkt = New Collection
             anzGleich = 0
@@ -203,9 +203,9 @@ Module auswPersonenbewegung
                     ' further down take persnr as the second part.
                     persKey = drPersonVj("gebdat").ToString.Replace(".", "X") & Chr(23) & drPersonVj("Persnr") & Chr(23) & drPersonVj("personengruppe")
                     ' A key seen again in the same year is reported as "Doppelt". Only the first
-                    ' occurrence goes into pers, idVJ and the person collections used for the
+                    ' occurrence goes into keysVJ, idVJ and the person collections used for the
                     ' later comparison.
-                    If pers.Contains(persKey) Then
+                    If keysVJ.Contains(persKey) Then
                         If Not vglBewegungJePerson Then Exit Try
                         drPerson = dtBewegung.NewRow
                         dtBewegung.Rows.Add(drPerson)
@@ -241,7 +241,7 @@ Module auswPersonenbewegung
                         End If
                         Exit Try
                     Else
-                        pers.Add(persKey, persKey)
+                        keysVJ.Add(persKey, persKey)
                         ' idVJ keeps the row id per key so departures can be looked up again in
                         ' the last pass.
                         idVJ.Add(drPersonVj("id"), persKey)
@@ -308,7 +308,7 @@ Module auswPersonenbewegung
                     drPersonAkt = dtPersonenAkt.Rows(ak)
                     persKey = drPersonAkt("gebdat").ToString.Replace(".", "X") & Chr(23) & drPersonAkt("Persnr") & Chr(23) & drPersonAkt("personengruppe")
 
-                    If colInfoAkt.Contains(persKey) Then
+                    If keysAkt.Contains(persKey) Then
                         If Not vglBewegungJePerson Then Exit Try
                         drPerson = dtBewegung.NewRow
                         dtBewegung.Rows.Add(drPerson)
@@ -344,7 +344,7 @@ Module auswPersonenbewegung
                         End If
                         Exit Try
                     Else
-                        colInfoAkt.Add(persKey, persKey)
+                        keysAkt.Add(persKey, persKey)
                         idAkt.Add(drPersonAkt("id"), persKey)
                         persInfo = New person
                         persInfo.drPerson = drPersonAkt
@@ -449,7 +449,7 @@ Module auswPersonenbewegung
             Next
             'Bewegungen
             'Zugang und Änderungen
-            For p = 1 To colInfoAkt.Count
+            For p = 1 To keysAkt.Count
 
                 If frmMain.pgInfo.Maximum > frmMain.pgInfo.Value + 1 Then
                     frmMain.pgInfo.Value += 1
@@ -457,11 +457,11 @@ Module auswPersonenbewegung
                 End If
 
                 ' Keys found in both years are compared for master data and part-time factor.
-                If pers.Contains(colInfoAkt(p)) Then
+                If keysVJ.Contains(keysAkt(p)) Then
                     'Person im VJ gefunden prüfen 
                     anzGleich += 1
-                    If vglPersonenDaten Then ds = vergleichePersonDatenAufAenderung(ds, colInfoVJTmpCol(colInfoAkt(p)), colInfoAkTmpCol(colInfoAkt(p)))
-                    If vglTeilzeit Then ds = vergleichePersonTZAufAenderung(ds, colInfoVJTmpCol(colInfoAkt(p)), colInfoAkTmpCol(colInfoAkt(p)))
+                    If vglPersonenDaten Then ds = vergleichePersonDatenAufAenderung(ds, colInfoVJTmpCol(keysAkt(p)), colInfoAkTmpCol(keysAkt(p)))
+                    If vglTeilzeit Then ds = vergleichePersonTZAufAenderung(ds, colInfoVJTmpCol(keysAkt(p)), colInfoAkTmpCol(keysAkt(p)))
                     Continue For
                 Else
                     ' zugang and abgang are counted even when no per-person rows are written.
@@ -473,7 +473,7 @@ Module auswPersonenbewegung
                         drPerson("personengruppe") = persGruppe
                         drPerson("bewegung") = "Zugang"
                         ' idAkt maps the key back to the id of its first current-year row.
-                        drPersonLst = dtPersonenAkt.Select("id=" & idAkt(colInfoAkt(p)))
+                        drPersonLst = dtPersonenAkt.Select("id=" & idAkt(keysAkt(p)))
 
                         drPersonAkt = drPersonLst(0)
                         drPerson("persNr") = drPersonAkt("persnr") & ""
@@ -494,17 +494,17 @@ Module auswPersonenbewegung
                             getATZOrJub(drPerson, drPersonErgAkt, False, useBWVJ)
                         End If
                     End If
-                    sp = colInfoAkt(p).ToString.Split(Chr(23))
+                    sp = keysAkt(p).ToString.Split(Chr(23))
                     persNr = sp(1)
                 End If
             Next
-            For p = 1 To pers.Count
+            For p = 1 To keysVJ.Count
                 If frmMain.pgInfo.Maximum > frmMain.pgInfo.Value + 1 Then
                     frmMain.pgInfo.Value += 1
                     Application.DoEvents()
                 End If
                 ' Persons present in both years were already handled in the previous loop.
-                If colInfoAkt.Contains(pers(p)) Then
+                If keysAkt.Contains(keysVJ(p)) Then
                 Else
                     abgang += 1
                     If vglBewegungJePerson Then
@@ -513,7 +513,7 @@ Module auswPersonenbewegung
                         dtBewegung.Rows.Add(drPerson)
                         drPerson("personengruppe") = persGruppe
                         drPerson("bewegung") = "Abgang"
-                        drPersonLst = dtPersonVJ.Select("id=" & idVJ(pers(p)))
+                        drPersonLst = dtPersonVJ.Select("id=" & idVJ(keysVJ(p)))
 
                         drPersonVj = drPersonLst(0)
                         drPerson("persNr") = drPersonVj("persnr") & ""
@@ -534,7 +534,7 @@ Module auswPersonenbewegung
                             getATZOrJub(drPerson, drPersonVj, True, useBWVJ)
                         End If
                     End If
-                    sp = pers(p).ToString.Split(Chr(23))
+                    sp = keysVJ(p).ToString.Split(Chr(23))
                     persNr = sp(1)
                 End If
             Next
