@@ -114,12 +114,12 @@ Module auswPersonenbewegung
     ''' Person when those comparisons are switched on. The totals start at 0 on each call.
     ''' </summary>
     Private Function auswPersBewPG(ByVal connVJ As clsConn, ByVal connAkt As clsConn, ByVal mandantVj As String, ByVal mandantAkt As String, ByVal persGruppe As String, ByVal textPG As String, ByVal ds As DS) As DS
-        Dim pers As Collection
+        Dim keysVJ As Collection
         Dim colInfoVJTmpCol As New Collection
         Dim persInfo As person
         Dim idVJ As Collection
         Dim colInfoAkTmpCol As New Collection
-        Dim colInfoAkt As Collection
+        Dim keysAkt As Collection
         Dim idAkt As Collection
 
         Dim drPersonVj As DataRow = Nothing
@@ -131,7 +131,7 @@ Module auswPersonenbewegung
         Dim tbBwVJ As Long
         Dim tbBwAkt As Long
         Dim dtBewegung As DataTable
-        Dim dtZustaendigkeitCodes As DataTable
+        Dim dtPersVerbrauch As DataTable
         Dim vj As Integer
         Dim zinsAk As Single
         Dim zinsVj As Single
@@ -140,10 +140,10 @@ Module auswPersonenbewegung
         dtBewegung = ds.Tables("BestandsBewegung")
 
 
-        dtZustaendigkeitCodes = ds.Tables("Personverbrauch")
+        dtPersVerbrauch = ds.Tables("Personverbrauch")
         Dim sp() As String
 
-        Dim klausel As String
+        Dim persKey As String
         Dim persNr As String
         Dim anzVj As Integer
         Dim anzAkt As Integer
@@ -156,8 +156,8 @@ Module auswPersonenbewegung
         Try
             Dim dtPersonenAkt As DataTable
             Dim dtPersonErgAkt As DataTable
-            Dim dsDV As DataView
-            Dim dvRfOChart As DataView
+            Dim dvPersVerbrauch As DataView
+            Dim dvPersDynAkt As DataView
             Dim dvMandantAkt, dvMandantVj As DataView
             Dim multidsHelper As clsMultiDS
 
@@ -166,7 +166,7 @@ Module auswPersonenbewegung
             dtPersonErgAkt = multidsHelper.DataTable("Perserg")
 
 
-            dvRfOChart = multidsHelper.DataTable("Persdyn").DefaultView
+            dvPersDynAkt = multidsHelper.DataTable("Persdyn").DefaultView
             dvMandantAkt = multidsHelper.DataTable("Mandant").DefaultView
             multidsHelper = openAuswDB(persGruppe, connVJ, mandantVj, False, False)
             Dim dtPersonVJ As DataTable = multidsHelper.DataTable("Person")
@@ -184,8 +184,8 @@ Module auswPersonenbewegung
             Application.DoEvents()
             zinsAnteil = 0
 
-            pers = New Collection
-            colInfoAkt = New Collection
+            keysVJ = New Collection
+            keysAkt = New Collection
             idVJ = New Collection
             idAkt = New Collection
             anzGleich = 0
@@ -201,11 +201,11 @@ Module auswPersonenbewegung
                     ' Person key: birth date, personnel number and group, joined by Chr(23). A
                     ' person only matches across years if all three parts are equal. The splits
                     ' further down take persnr as the second part.
-                    klausel = drPersonVj("gebdat").ToString.Replace(".", "X") & Chr(23) & drPersonVj("Persnr") & Chr(23) & drPersonVj("personengruppe")
+                    persKey = drPersonVj("gebdat").ToString.Replace(".", "X") & Chr(23) & drPersonVj("Persnr") & Chr(23) & drPersonVj("personengruppe")
                     ' A key seen again in the same year is reported as "Doppelt". Only the first
-                    ' occurrence goes into pers, idVJ and the person collections used for the
+                    ' occurrence goes into keysVJ, idVJ and the person collections used for the
                     ' later comparison.
-                    If pers.Contains(klausel) Then
+                    If keysVJ.Contains(persKey) Then
                         If Not vglBewegungJePerson Then Exit Try
                         drPerson = dtBewegung.NewRow
                         dtBewegung.Rows.Add(drPerson)
@@ -241,14 +241,14 @@ Module auswPersonenbewegung
                         End If
                         Exit Try
                     Else
-                        pers.Add(klausel, klausel)
+                        keysVJ.Add(persKey, persKey)
                         ' idVJ keeps the row id per key so departures can be looked up again in
                         ' the last pass.
-                        idVJ.Add(drPersonVj("id"), klausel)
+                        idVJ.Add(drPersonVj("id"), persKey)
                         persInfo = New person
                         persInfo.drPerson = drPersonVj
                         If vglWerteVerbrauch Then
-                            drPersVerbrauch = dtZustaendigkeitCodes.NewRow
+                            drPersVerbrauch = dtPersVerbrauch.NewRow
                             drPersVerbrauch("name") = drPersonVj("name") & ""
                             drPersVerbrauch("persNr") = drPersonVj("persnr") & ""
                             drPersVerbrauch("geschl") = drPersonVj("geschlecht") & ""
@@ -256,7 +256,7 @@ Module auswPersonenbewegung
                             ' The current-year pass finds this row again by Persnr and Mitglied.
                             drPersVerbrauch("Personengruppe") = persGruppe
                             drPersVerbrauch("Mitglied") = drPersonVj("Mitglied")
-                            dtZustaendigkeitCodes.Rows.Add(drPersVerbrauch)
+                            dtPersVerbrauch.Rows.Add(drPersVerbrauch)
                         End If
 
                     End If
@@ -294,7 +294,7 @@ Module auswPersonenbewegung
 
 
                 ' Duplicates leave persInfo as Nothing, so each key is stored once.
-                If Not persInfo Is Nothing Then colInfoVJTmpCol.Add(persInfo, klausel)
+                If Not persInfo Is Nothing Then colInfoVJTmpCol.Add(persInfo, persKey)
             Next
 
             For ak = 0 To dtPersonenAkt.Rows.Count - 1
@@ -306,9 +306,9 @@ Module auswPersonenbewegung
                 zinsAk = 0 'Zinsanteil Bestandsumbuchung
                 Try
                     drPersonAkt = dtPersonenAkt.Rows(ak)
-                    klausel = drPersonAkt("gebdat").ToString.Replace(".", "X") & Chr(23) & drPersonAkt("Persnr") & Chr(23) & drPersonAkt("personengruppe")
+                    persKey = drPersonAkt("gebdat").ToString.Replace(".", "X") & Chr(23) & drPersonAkt("Persnr") & Chr(23) & drPersonAkt("personengruppe")
 
-                    If colInfoAkt.Contains(klausel) Then
+                    If keysAkt.Contains(persKey) Then
                         If Not vglBewegungJePerson Then Exit Try
                         drPerson = dtBewegung.NewRow
                         dtBewegung.Rows.Add(drPerson)
@@ -344,22 +344,22 @@ Module auswPersonenbewegung
                         End If
                         Exit Try
                     Else
-                        colInfoAkt.Add(klausel, klausel)
-                        idAkt.Add(drPersonAkt("id"), klausel)
+                        keysAkt.Add(persKey, persKey)
+                        idAkt.Add(drPersonAkt("id"), persKey)
                         persInfo = New person
                         persInfo.drPerson = drPersonAkt
                         If vglWerteVerbrauch Then
-                            dsDV = dtZustaendigkeitCodes.DefaultView
+                            dvPersVerbrauch = dtPersVerbrauch.DefaultView
                             ' Single quotes are doubled so that a personnel number containing one
                             ' still forms a valid RowFilter literal.
-                            dsDV.RowFilter = "Persnr='" & CStr(drPersonAkt("persnr") & "").Replace("'", "''") & "' AND Mitglied='" & CStr(drPersonAkt("Mitglied") & "").Replace("'", "''") & "'"
+                            dvPersVerbrauch.RowFilter = "Persnr='" & CStr(drPersonAkt("persnr") & "").Replace("'", "''") & "' AND Mitglied='" & CStr(drPersonAkt("Mitglied") & "").Replace("'", "''") & "'"
                             If vglWerteVerbrauch Then
                                 ' A match means the person already has a value-consumption row
                                 ' from the prior year, and the current values are written onto
                                 ' that same row. Persons new this year get a fresh row with the
                                 ' prior-year values set to 0.
-                                If dsDV.Count = 0 Then
-                                    drPersVerbrauch = dtZustaendigkeitCodes.NewRow
+                                If dvPersVerbrauch.Count = 0 Then
+                                    drPersVerbrauch = dtPersVerbrauch.NewRow
                                     drPersVerbrauch("name") = drPersonAkt("name") & ""
                                     drPersVerbrauch("persNr") = drPersonAkt("persnr") & ""
                                     drPersVerbrauch("geschl") = drPersonAkt("geschlecht") & ""
@@ -367,9 +367,9 @@ Module auswPersonenbewegung
                                     drPersVerbrauch("vj") = 0
                                     drPersVerbrauch("vjKP") = 0
                                     drPersVerbrauch("Personengruppe") = drPersonAkt("personengruppe")
-                                    dtZustaendigkeitCodes.Rows.Add(drPersVerbrauch)
+                                    dtPersVerbrauch.Rows.Add(drPersVerbrauch)
                                 Else
-                                    drPersVerbrauch = dsDV(0).Row
+                                    drPersVerbrauch = dvPersVerbrauch(0).Row
                                 End If
                             End If
                         End If
@@ -410,11 +410,11 @@ Module auswPersonenbewegung
                     ' Splits the interest out of the current value using the rate. Example: value
                     ' 10,600 at 6 gives 10,600 − 10,600 / 1.06 = 600.
                     zinsAk = zinsAk - zinsAk / (1 + zinsVj)
-                    dvRfOChart.RowFilter = "persid=" & drPersonAkt("persid")
+                    dvPersDynAkt.RowFilter = "persid=" & drPersonAkt("persid")
                     Dim drRfO As DataRow
                     Dim bwRfO As Single
-                    If dvRfOChart.Count > 0 Then
-                        drRfO = dvRfOChart(0).Row
+                    If dvPersDynAkt.Count > 0 Then
+                        drRfO = dvPersDynAkt(0).Row
                         Select Case persGruppe
                             Case "Rentner(in)", "Versorgungsempfänger"
                                 ' Rate value times payments per year, taken from the first Persdyn
@@ -444,12 +444,12 @@ Module auswPersonenbewegung
 
 
                 If Not persInfo Is Nothing Then
-                    colInfoAkTmpCol.Add(persInfo, klausel)
+                    colInfoAkTmpCol.Add(persInfo, persKey)
                 End If
             Next
             'Bewegungen
             'Zugang und Änderungen
-            For p = 1 To colInfoAkt.Count
+            For p = 1 To keysAkt.Count
 
                 If frmMain.pgInfo.Maximum > frmMain.pgInfo.Value + 1 Then
                     frmMain.pgInfo.Value += 1
@@ -457,11 +457,11 @@ Module auswPersonenbewegung
                 End If
 
                 ' Keys found in both years are compared for master data and part-time factor.
-                If pers.Contains(colInfoAkt(p)) Then
+                If keysVJ.Contains(keysAkt(p)) Then
                     'Person im VJ gefunden prüfen 
                     anzGleich += 1
-                    If vglPersonenDaten Then ds = vergleichePersonDatenAufAenderung(ds, colInfoVJTmpCol(colInfoAkt(p)), colInfoAkTmpCol(colInfoAkt(p)))
-                    If vglTeilzeit Then ds = vergleichePersonTZAufAenderung(ds, colInfoVJTmpCol(colInfoAkt(p)), colInfoAkTmpCol(colInfoAkt(p)))
+                    If vglPersonenDaten Then ds = vergleichePersonDatenAufAenderung(ds, colInfoVJTmpCol(keysAkt(p)), colInfoAkTmpCol(keysAkt(p)))
+                    If vglTeilzeit Then ds = vergleichePersonTZAufAenderung(ds, colInfoVJTmpCol(keysAkt(p)), colInfoAkTmpCol(keysAkt(p)))
                     Continue For
                 Else
                     ' zugang and abgang are counted even when no per-person rows are written.
@@ -473,7 +473,7 @@ Module auswPersonenbewegung
                         drPerson("personengruppe") = persGruppe
                         drPerson("bewegung") = "Zugang"
                         ' idAkt maps the key back to the id of its first current-year row.
-                        drPersonLst = dtPersonenAkt.Select("id=" & idAkt(colInfoAkt(p)))
+                        drPersonLst = dtPersonenAkt.Select("id=" & idAkt(keysAkt(p)))
 
                         drPersonAkt = drPersonLst(0)
                         drPerson("persNr") = drPersonAkt("persnr") & ""
@@ -494,17 +494,17 @@ Module auswPersonenbewegung
                             getATZOrJub(drPerson, drPersonErgAkt, False, useBWVJ)
                         End If
                     End If
-                    sp = colInfoAkt(p).ToString.Split(Chr(23))
+                    sp = keysAkt(p).ToString.Split(Chr(23))
                     persNr = sp(1)
                 End If
             Next
-            For p = 1 To pers.Count
+            For p = 1 To keysVJ.Count
                 If frmMain.pgInfo.Maximum > frmMain.pgInfo.Value + 1 Then
                     frmMain.pgInfo.Value += 1
                     Application.DoEvents()
                 End If
                 ' Persons present in both years were already handled in the previous loop.
-                If colInfoAkt.Contains(pers(p)) Then
+                If keysAkt.Contains(keysVJ(p)) Then
                 Else
                     abgang += 1
                     If vglBewegungJePerson Then
@@ -513,7 +513,7 @@ Module auswPersonenbewegung
                         dtBewegung.Rows.Add(drPerson)
                         drPerson("personengruppe") = persGruppe
                         drPerson("bewegung") = "Abgang"
-                        drPersonLst = dtPersonVJ.Select("id=" & idVJ(pers(p)))
+                        drPersonLst = dtPersonVJ.Select("id=" & idVJ(keysVJ(p)))
 
                         drPersonVj = drPersonLst(0)
                         drPerson("persNr") = drPersonVj("persnr") & ""
@@ -534,7 +534,7 @@ Module auswPersonenbewegung
                             getATZOrJub(drPerson, drPersonVj, True, useBWVJ)
                         End If
                     End If
-                    sp = pers(p).ToString.Split(Chr(23))
+                    sp = keysVJ(p).ToString.Split(Chr(23))
                     persNr = sp(1)
                 End If
             Next
@@ -543,8 +543,8 @@ Module auswPersonenbewegung
             ' rounded interest share.
             If vglVerdichtet Then
 
-                dtZustaendigkeitCodes = ds.Tables("Person")
-                drPerson = dtZustaendigkeitCodes.NewRow
+                dtPersVerbrauch = ds.Tables("Person")
+                drPerson = dtPersVerbrauch.NewRow
                 drPerson("personengruppe") = persGruppe
                 drPerson("anzVJ") = anzVj
                 drPerson("anzAkt") = anzAkt
@@ -553,7 +553,7 @@ Module auswPersonenbewegung
                 drPerson("RkStVJ") = tbBwVJ
                 drPerson("RkStAkt") = tbBwAkt
                 drPerson("zinsAnteil") = zinsAnteil
-                dtZustaendigkeitCodes.Rows.Add(drPerson)
+                dtPersVerbrauch.Rows.Add(drPerson)
 
 
             End If
@@ -581,13 +581,13 @@ Module auswPersonenbewegung
         Dim aenderung As Boolean = False
         Dim drPersonVj, drPersonAkt As DataRow
         Dim colPersonCaptionAkt As Collection
-        Dim persNr, name0, name1, persNr1, PersGruppe As String
+        Dim persNrVj, nameVj, nameAkt, persNrAkt, PersGruppe As String
         drPersonVj = personVj.drPerson
         drPersonAkt = personAkt.drPerson
-        name0 = drPersonVj("name") & ""
-        persNr = drPersonVj("persnr") & ""
-        name1 = drPersonAkt("name") & ""
-        persNr1 = drPersonAkt("persnr") & ""
+        nameVj = drPersonVj("name") & ""
+        persNrVj = drPersonVj("persnr") & ""
+        nameAkt = drPersonAkt("name") & ""
+        persNrAkt = drPersonAkt("persnr") & ""
         PersGruppe = drPersonAkt("personengruppe") & ""
         Dim versArt As String = drPersonAkt("Versorgungsart") & ""
         ' colRenHblCaption is created empty. For every group other than active and former active,
@@ -612,8 +612,8 @@ Module auswPersonenbewegung
                     If drPersonVj(c.Caption) & "" <> drPersonAkt(c.Caption) & "" Then
 
                         drPersonDatenNew = dtPersonendaten.NewRow
-                        drPersonDatenNew("persnr") = persNr1
-                        drPersonDatenNew("name") = name1
+                        drPersonDatenNew("persnr") = persNrAkt
+                        drPersonDatenNew("name") = nameAkt
                         drPersonDatenNew("parameter") = colPersonCaptionAkt(c.Caption)
                         drPersonDatenNew("vj") = drPersonVj(c.Caption) & ""
                         drPersonDatenNew("akt") = drPersonAkt(c.Caption) & ""
@@ -697,8 +697,8 @@ Module auswPersonenbewegung
 
                     End If
                     drPersonDatenNew = dtPersonendaten.NewRow
-                    drPersonDatenNew("persnr") = persNr1
-                    drPersonDatenNew("name") = name1
+                    drPersonDatenNew("persnr") = persNrAkt
+                    drPersonDatenNew("name") = nameAkt
                     ' For Beamtenversorgung, the Unverfallbar field is labelled with the
                     ' ErgUnverfallbarBeamt caption. Collection keys ignore case, like this
                     ' comparison.
